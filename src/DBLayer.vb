@@ -448,7 +448,7 @@ Public Class DBLayer
 
         'Statement erstellen
         Dim tmpSQL As String = "select * " & vbNewLine
-        tmpSQL &= "from " & cT_GEWERK & vbNewLine
+        tmpSQL &= "from " & cT_CONFIG_UEBERNAHME_DEFINITION & vbNewLine
         tmpSQL &= "where GEWERK_ID = " & gewerkID
 
         Dim table As DataTable

@@ -3,9 +3,9 @@ Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.Xml.XPath
 
-Imports TORTERIOObjectLibrary.DBLayer
+Imports ISHObjectLibrary.DBLayer
 
-Imports TORTERIO.XMLStructure
+Imports ISH.XMLStructure
 
 
 Public Class Functions
@@ -189,7 +189,7 @@ Public Class Functions
         Dim dt As DataTable = DBLayer.SelectExportDefinition(config_id, gewerk_id, ID)
 
         'Neuen Datensatz einfügen
-        DBLayer.InsertCopyDefinition(NewID, dt(0))
+        DBLayer.InsertCopyDefinition(NewID, dt.Rows(0))
 
         ' ID is only overwritten after the insert call.
         ID = NewID

@@ -1,11 +1,11 @@
-Imports TORTERIO.XMLStructure
+Imports ISH.XMLStructure
 
 ''' <summary>
 ''' Builds one UPDATE or INSERT for m_TableName. Values are sent as parameters, but table and field
 ''' names are put into the SQL text inside brackets.
 ''' </summary>
 Public Class InsertUpateManager
-    Private m_ds As TORTERIODataSource
+    Private m_ds As ISHDataSource
     Private m_TableName As String
 
     Public Class ParamaterWrapper
@@ -29,7 +29,7 @@ Public Class InsertUpateManager
         End Get
     End Property
 
-    Public Sub New(ds As TORTERIODataSource, TableName As String)
+    Public Sub New(ds As ISHDataSource, TableName As String)
         m_ds = ds
         m_TableName = TableName
     End Sub

@@ -53,6 +53,10 @@ Public Class ucCombobox
         End Get
         Set(ByVal value As Object)
             Try
+                ' The list selects only a value of its own type, so the value is converted to the
+                ' type of the ValueMember column first.
+                Dim table = TryCast(cbCombobox.DataSource, DataTable)
+                If table IsNot Nothing AndAlso value IsNot Nothing Then value = Convert.ChangeType(value, table.Columns(cbCombobox.ValueMember).DataType)
                 cbCombobox.SelectedValue = value
             Catch ex As Exception
                 ' A value the list cannot take selects the last item; on an empty list that is -1,

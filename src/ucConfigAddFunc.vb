@@ -143,7 +143,7 @@ Public Class ucConfigAddFunc
 
             ' The highest AddFunc ID is taken as the entry the dialog just created and is
             ' selected.
-            Dim id As Integer = CInt(DBLayer.SelectMaxID(DBLayer.MaxID.AddFunc)(0).Item(0))
+            Dim id As Integer = CInt(DBLayer.SelectMaxID(DBLayer.MaxID.AddFunc).Rows(0).Item(0))
             cbAddFunc.SelectedValue = id
         End If
     End Sub

@@ -103,7 +103,7 @@ Public Class ucConfigDefinition
                 Symbol.Dispose()
             End If
             If cb_STDSYMB.SelectedItem <> "Kein Symbol" And cb_STDSYMB.SelectedItem <> "" And cb_STDSYMB.SelectedItem <> String.Empty Then
-                Dim SymbolPath As String = Functions.ImgPath & "\" & cb_STDSYMB.SelectedItem
+                Dim SymbolPath As String = IO.Path.Combine(Functions.ImgPath, cb_STDSYMB.SelectedItem)
                 ' A Bitmap loaded from a file keeps that file locked until it is disposed. That is
                 ' why the previous one is disposed before a new one is created.
                 Symbol = New Bitmap(SymbolPath)

@@ -51,6 +51,8 @@ Public Class ucConfigMain
         AddHandler UcConfig_Definition.Reload, AddressOf Me.ReloadDB
         AddHandler dNeuDefinition.Reload, AddressOf Me.ReloadDB
         AddHandler UcConfig_Definition.UpdateSymbols, AddressOf Me.UpdateSymbols
+        AddHandler UcConfig_Konfiguration.NeuBeschreib_Closed, AddressOf Me.UcConfigBeschreib1_NeuBeschreib_Closed
+        AddHandler Me.NeuBeschreib_Closed, AddressOf Me.UcConfigBeschreib1_NeuBeschreib_Closed
 
     End Sub
 
@@ -155,7 +157,7 @@ Public Class ucConfigMain
 
             ' The Export constructor does the whole export. The last argument is False here and
             ' True for the cloud exports.
-            Call New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, exportType, False)
+            Dim exported As New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, exportType, False)
 
         End If
     End Sub
@@ -168,7 +170,7 @@ Public Class ucConfigMain
             Dim strFile As String = dlgOpen.FileName
             ' The file is imported into the configuration currently selected. Reload then gets the
             ' selected node's Name, or an empty string if nothing is selected.
-            Call New Import(strFile, CInt(cb_Beschreib.SelectedValue))
+            Dim imported As New Import(strFile, CInt(cb_Beschreib.SelectedValue))
             Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
             Dim gewerkID As String = String.Empty
             If Not UcConfig_GewerkTree.trvGewerke.SelectedNode Is Nothing Then
@@ -231,7 +233,7 @@ Public Class ucConfigMain
 
             Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
 
-            Call New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, Export.ExportType.Config, False)
+            Dim exported As New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, Export.ExportType.Config, False)
         End If
 
     End Sub
@@ -291,7 +293,7 @@ Public Class ucConfigMain
             If exportType <> Export.ExportType.Selected Then Exit For
         Next
 
-        Call New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, exportType, True)
+        Dim exported As New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, exportType, True)
         Dim cloudMessage = Path.GetFileName(strFile)
         Dim cloudDescription = "ELDATIA-Konfigurator Export"
         Call CloudServices.CloudServices.CloudUpload(cloudMessage, cloudDescription, strFile)
@@ -301,7 +303,7 @@ Public Class ucConfigMain
         Dim strFile = Path.ChangeExtension(Path.Combine(Path.GetDirectoryName(Path.GetTempFileName()), cb_Beschreib.Text & Now.ToString("yyyyMMddhhmmss")), ".rce")
         Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
 
-        Call New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, Export.ExportType.Config, True)
+        Dim exported As New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, Export.ExportType.Config, True)
 
         Dim cloudMessage = Path.GetFileName(strFile)
         Dim cloudDescription = "ELDATIA-Konfigurator Export"
@@ -323,7 +325,7 @@ Public Class ucConfigMain
 
         ' CloudDownload returns a local file path, which is imported like a file picked from disk.
         Dim strFile As String = CloudServices.CloudServices.CloudDownload()
-        Call New Import(strFile, CInt(cb_Beschreib.SelectedValue))
+        Dim imported As New Import(strFile, CInt(cb_Beschreib.SelectedValue))
         Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
         Dim gewerkID As String = String.Empty
         If Not UcConfig_GewerkTree.trvGewerke.SelectedNode Is Nothing Then
@@ -533,7 +535,7 @@ Public Class ucConfigMain
 
             Dim ds As ISH.XMLStructure.ISHDataSource
             If Functions.DBPath.EndsWith(".sqldef") Then
-                Dim builder As New System.Data.OleDb.OleDbConnectionStringBuilder()
+                Dim builder As New System.Data.Common.DbConnectionStringBuilder()
                 builder.ConnectionString = ReadSQLDEF(Functions.DBPath)
 
 
