@@ -337,13 +337,9 @@ Public Class ucConfigDefinition
             ElseIf TypeOf c Is TrackBar Then
                 c.Tag = CType(c, TrackBar).Value
             ElseIf TypeOf c Is FlowLayoutPanel Then
-                For Each newC In CType(c, FlowLayoutPanel).Controls
-                    SetCurrentText(newC)
-                Next
+                SetCurrentText(c)
             ElseIf TypeOf c Is Panel Then
-                For Each newC In CType(c, Panel).Controls
-                    SetCurrentText(newC)
-                Next
+                SetCurrentText(c)
             End If
         Next
     End Sub
@@ -393,13 +389,9 @@ Public Class ucConfigDefinition
                     Return False
                 End If
             ElseIf TypeOf c Is FlowLayoutPanel Then
-                For Each newC In CType(c, FlowLayoutPanel).Controls
-                    If Not CheckChange(newC) Then Return False
-                Next
+                If Not CheckChange(c) Then Return False
             ElseIf TypeOf c Is Panel Then
-                For Each newC In CType(c, Panel).Controls
-                    If Not CheckChange(newC) Then Return False
-                Next
+                If Not CheckChange(c) Then Return False
             End If
             ' A control painted with Functions.ShowChangeColor counts as changed even when its
             ' value matches the snapshot. SetColor in save, discard and clear repaints the direct
