@@ -45,8 +45,8 @@ Namespace CloudServices
             Text = "Cloud-Anmeldung"
             ClientSize = New Size(275, 108)
             FormBorderStyle = FormBorderStyle.FixedDialog
-            Controls.AddRange({New Label With {.Text = "Benutzer", .Location = New Point(12, 15)}, tbUser,
-                               New Label With {.Text = "Passwort", .Location = New Point(12, 43)}, tbPassword, bOK, bCancel})
+            Controls.AddRange({New Label With {.Text = "Benutzer", .Location = New Point(12, 15), .AutoSize = True}, tbUser,
+                               New Label With {.Text = "Passwort", .Location = New Point(12, 43), .AutoSize = True}, tbPassword, bOK, bCancel})
             AcceptButton = bOK
             CancelButton = bCancel
         End Sub
