@@ -1,10 +1,6 @@
 ''' <summary>The data jobs, through DBLayer and the Export and Import classes over the stand-in.</summary>
 Public Class DataTests
 
-    Private Shared Function Ints(db As TestDb, sql As String) As Integer()
-        Return db.Run(sql).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
-    End Function
-
     <Fact>
     Public Sub Connect_finds_schema_and_lists_configurations()
         Dim db As New TestDb
@@ -32,9 +28,9 @@ Public Class DataTests
         Assert.Equal(3, DBLayer.CopyBeschreib(1))
         Assert.Equal("Standard_Kopie", db.Value("select CONFIG_NAME1 from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 3"))
         ' Definitions: max ID 4, so the three copies get 6, 7, 8; extra functions: max 2 gives 3, 4.
-        Assert.Equal({6, 7, 8}, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3 order by ID"))
-        Assert.Equal({1, 2, 3}, Ints(db, "select GEWERK_ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3 order by ID"))
-        Assert.Equal({3, 4}, Ints(db, "select ID from T_ADDFUNC where CONFIG_ID = 3 order by ID"))
+        Assert.Equal({6, 7, 8}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3 order by ID"))
+        Assert.Equal({1, 2, 3}, db.Ints("select GEWERK_ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3 order by ID"))
+        Assert.Equal({3, 4}, db.Ints("select ID from T_ADDFUNC where CONFIG_ID = 3 order by ID"))
     End Sub
 
     <Fact>
@@ -59,7 +55,7 @@ Public Class DataTests
 
         Assert.True(Functions.DeleteDefinition(5))
         Assert.False(Functions.DeleteDefinition(5))
-        Assert.Equal({4, 6}, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 2 order by ID"))
+        Assert.Equal({4, 6}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 2 order by ID"))
     End Sub
 
     <Fact>
@@ -79,7 +75,7 @@ Public Class DataTests
         Assert.Equal("E_NEU", db.Value("select TO_LAYER from T_GEWERK where GEWERK_ID = 1"))
 
         Assert.True(DBLayer.DeleteGewerke("'3', 5"))
-        Assert.Equal({1, 2}, Ints(db, "select GEWERK_ID from T_GEWERK order by GEWERK_ID"))
+        Assert.Equal({1, 2}, db.Ints("select GEWERK_ID from T_GEWERK order by GEWERK_ID"))
     End Sub
 
     <Fact>
@@ -115,13 +111,9 @@ Public Class DataTests
                          "select GEWERK_ID, GEWERK_UNTERGRUPPE from T_GEWERK order by GEWERK_ID",
                          "select * from T_ADDFUNC order by ID",
                          "select CONFIG_ID, CONFIG_NAME1, Execute_AddFuncs from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 1"}
-            Assert.Equal(Rows(db.Run(query)), Rows(target.Run(query)))
+            Assert.Equal(db.Rows(query), target.Rows(query))
         Next
     End Sub
-
-    Friend Shared Function Rows(t As DataTable) As String()
-        Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     <Fact>
     Public Sub Import_refuses_a_file_lacking_a_table()
@@ -149,10 +141,10 @@ Public Class DataTests
         imported.Rows(0)("ADDFUNC_DESCRIPTION") = "neu"
         ' ID is left out of the match, so every extra function of CONFIG_ID 1 takes the row.
         Assert.True(DBLayer.UpdateImport(imported.Rows(0), DBLayer.cT_ADDFUNC, "ID;CONFIG_ID"))
-        Assert.Equal({"2|neu", "2|neu"}, Rows(db.Run("select ID, ADDFUNC_DESCRIPTION from T_ADDFUNC")))
+        Assert.Equal({"2|neu", "2|neu"}, db.Rows("select ID, ADDFUNC_DESCRIPTION from T_ADDFUNC"))
 
         ' ID is the first column: max 2 plus 1.
         Assert.True(DBLayer.InsertNewImportAFDEF(imported.Rows(0), DBLayer.cT_ADDFUNC, 9, "Config_ID"))
-        Assert.Equal({3}, Ints(db, "select ID from T_ADDFUNC where CONFIG_ID = 9"))
+        Assert.Equal({3}, db.Ints("select ID from T_ADDFUNC where CONFIG_ID = 9"))
     End Sub
 End Class

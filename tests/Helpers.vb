@@ -46,6 +46,16 @@ Friend Class TestDb
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
     End Function
 
+    ''' <summary>The first column of each row as an integer.</summary>
+    Public Function Ints(sql As String) As Integer()
+        Return Run(sql).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+    End Function
+
+    ''' <summary>Each row as its values joined by "|".</summary>
+    Public Function Rows(sql As String) As String()
+        Return Run(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+    End Function
+
     ''' <summary>Connects DBLayer as the panel does for a .sqldef: SQL Server stand-in, schema looked up.</summary>
     Public Sub Connect()
         DBLayer.DataSource = New ISHSqlServerDS(Folder, "Konfiguration")

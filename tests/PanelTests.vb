@@ -15,10 +15,6 @@ Public Class PanelTests
         Return folder
     End Function
 
-    Private Shared Function Ints(db As TestDb, sql As String) As Integer()
-        Return db.Run(sql).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
-    End Function
-
     Private Shared Function Texts(nodes As TreeNodeCollection) As String()
         Return nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
     End Function
@@ -72,7 +68,7 @@ Public Class PanelTests
             ed.tbOBJECTLAYER.Text = "LAYER_NEU"
             ed.cb_STDSYMB.SelectedItem = "b.png"
             ed.btn_Save.PerformClick()
-            Assert.Equal({"1|1|LAYER_NEU|b.png|32|200"}, DataTests.Rows(db.Run("select CONFIG_ID, GEWERK_ID, OBJECTLAYER, XML_StdSymb, XML_SymbAlign, XML_LAYER_ALPHA from T_CONFIG_UEBERNAHME_DEFINITION where ID = 1")))
+            Assert.Equal({"1|1|LAYER_NEU|b.png|32|200"}, db.Rows("select CONFIG_ID, GEWERK_ID, OBJECTLAYER, XML_StdSymb, XML_SymbAlign, XML_LAYER_ALPHA from T_CONFIG_UEBERNAHME_DEFINITION where ID = 1"))
             Assert.Equal(1, h.Tree.SelectedNode.Tag)
             Using d As New Dialogs
                 h.Open(h.Node("Steckdosen"))
@@ -120,19 +116,19 @@ Public Class PanelTests
                                    End Sub)
                 menu.tsmiNeu.PerformClick()
             End Using
-            Assert.Equal({"5|1|3|BLOCK"}, DataTests.Rows(db.Run("select ID, CONFIG_ID, GEWERK_ID, OBJECTTYP from T_CONFIG_UEBERNAHME_DEFINITION where ID = 5")))
+            Assert.Equal({"5|1|3|BLOCK"}, db.Rows("select ID, CONFIG_ID, GEWERK_ID, OBJECTTYP from T_CONFIG_UEBERNAHME_DEFINITION where ID = 5"))
             Assert.Equal(2, h.Node("Sanitaer").Nodes.Count)
 
             h.Tree.SelectedNode = h.Node("Leuchten")
             menu.tsmiCopy.PerformClick()
-            Assert.Equal({"6|1|2|x.png"}, DataTests.Rows(db.Run("select ID, CONFIG_ID, GEWERK_ID, XML_StdSymb from T_CONFIG_UEBERNAHME_DEFINITION where ID = 6")))
+            Assert.Equal({"6|1|2|x.png"}, db.Rows("select ID, CONFIG_ID, GEWERK_ID, XML_StdSymb from T_CONFIG_UEBERNAHME_DEFINITION where ID = 6"))
             Assert.Equal(6, h.Tree.SelectedNode.Tag)
 
             h.Tree.SelectedNode = h.Node("Elektro")
             Using d As New Dialogs(Dialogs.Yes)
                 menu.tsmiDelete.PerformClick()
             End Using
-            Assert.Equal({3, 4, 5}, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION order by ID"))
+            Assert.Equal({3, 4, 5}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION order by ID"))
             Assert.Equal({"Sanitaer"}, Texts(h.Tree.Nodes))
         End Using
     End Sub
@@ -255,9 +251,9 @@ Public Class PanelTests
         Dim db As New TestDb
         Using h = Reimport(db, "insert into T_CONFIG_UEBERNAHME_DEFINITION (ID, CONFIG_ID, GEWERK_ID, IS_POINT) values (9, 1, 3, 0)",
                            Overwrite(Sub(dlg) dlg.chbDelete.Checked = True))
-            Assert.Equal({1, 2, 3}, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 order by ID"))
-            Assert.Equal({1, 2}, Ints(db, "select ID from T_ADDFUNC order by ID"))
-            Assert.Equal({1, 2, 3}, Ints(db, "select GEWERK_ID from T_GEWERK order by GEWERK_ID"))
+            Assert.Equal({1, 2, 3}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 order by ID"))
+            Assert.Equal({1, 2}, db.Ints("select ID from T_ADDFUNC order by ID"))
+            Assert.Equal({1, 2, 3}, db.Ints("select GEWERK_ID from T_GEWERK order by GEWERK_ID"))
         End Using
     End Sub
 
@@ -266,8 +262,8 @@ Public Class PanelTests
         Dim db As New TestDb
         Using h = Reimport(db, "select 1", Overwrite(Sub(dlg) dlg.chbNewID.Checked = True), Dialogs.Ok)
             Assert.Equal("Standard", db.Value("select CONFIG_NAME1 from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 3"))
-            Assert.Equal(3, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3").Length)
-            Assert.Equal({3, 4}, Ints(db, "select ID from T_ADDFUNC where CONFIG_ID = 3 order by ID"))
+            Assert.Equal(3, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3").Length)
+            Assert.Equal({3, 4}, db.Ints("select ID from T_ADDFUNC where CONFIG_ID = 3 order by ID"))
         End Using
     End Sub
 
@@ -360,7 +356,7 @@ Public Class PanelTests
                                    End Sub)
                 tab.bNeuBeschreib.PerformClick()
             End Using
-            Assert.Equal({"3|1|Verschieben|Neuer Name|1|3|ATT2|geaendert"}, DataTests.Rows(db.Run("select ID, CONFIG_ID, ADDFUNC_BEZEICHNUNG, ADDFUNC_FUNCNAME, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_REPLACEATTRIBUTE, ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 3")))
+            Assert.Equal({"3|1|Verschieben|Neuer Name|1|3|ATT2|geaendert"}, db.Rows("select ID, CONFIG_ID, ADDFUNC_BEZEICHNUNG, ADDFUNC_FUNCNAME, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_REPLACEATTRIBUTE, ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 3"))
             Assert.Equal(3, tab.cbAddFunc.SelectedValue)
         End Using
     End Sub
@@ -381,7 +377,7 @@ Public Class PanelTests
                 Assert.StartsWith("Das Gewerk mit der ID ""3"" wird bereits verwendet.", d.Texts(0))
                 Assert.Equal("Speichern erfolgreich!", d.Texts(1))
             End Using
-            Assert.Equal({"1|E_NEU", "2|E_LEUCHT", "3|S_WB"}, DataTests.Rows(db.Run("select GEWERK_ID, TO_LAYER from T_GEWERK order by GEWERK_ID")))
+            Assert.Equal({"1|E_NEU", "2|E_LEUCHT", "3|S_WB"}, db.Rows("select GEWERK_ID, TO_LAYER from T_GEWERK order by GEWERK_ID"))
 
             tab.dgvGewerke.CurrentCell = tab.dgvGewerke.Rows(2).Cells("GEWERK_ID")
             Using d As New Dialogs(Sub(f)
@@ -400,8 +396,8 @@ Public Class PanelTests
                 tab.bNew.PerformClick()
                 Assert.StartsWith("Die von Ihnen angegebene GEWERK_ID ist bereitsvorhanden!", d.Texts(1))
             End Using
-            Assert.Equal({"7|Sanitaer|Duschen|S_WB"}, DataTests.Rows(db.Run("select GEWERK_ID, GEWERK_OBERGRUPPE, GEWERK_UNTERGRUPPE, TO_LAYER from T_GEWERK where GEWERK_ID = 7")))
-            Assert.Equal({5}, Ints(db, "select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 and GEWERK_ID = 7"))
+            Assert.Equal({"7|Sanitaer|Duschen|S_WB"}, db.Rows("select GEWERK_ID, GEWERK_OBERGRUPPE, GEWERK_UNTERGRUPPE, TO_LAYER from T_GEWERK where GEWERK_ID = 7"))
+            Assert.Equal({5}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 and GEWERK_ID = 7"))
             Assert.Equal({"Duschen", "Waschbecken"}, Texts(h.Node("Sanitaer").Nodes))
         End Using
     End Sub
