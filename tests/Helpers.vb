@@ -1,7 +1,5 @@
 ' Test helpers: a temporary database made from src/Schema.sql through the stand-in, the panel on a
 ' form as the example joins it, and answers for the dialogs and message boxes the code opens.
-Imports System.Reflection
-Imports ISH.XMLStructure
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

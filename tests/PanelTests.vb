@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The panel's jobs, run through ucConfigMain as the example joins it.</summary>
 Public Class PanelTests
 
