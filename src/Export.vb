@@ -81,6 +81,7 @@ Public Class Export
     Private Function DoExport(TreeView As TreeView, configID As Integer) As Boolean
         m_dtAddFunc = DBLayer.SelectAddFuncByConfigID(configID, False)
         m_dtBeschreib = DBLayer.SelectConfigBeschreib(configID)
+        Dim sDone As New HashSet(Of String)
 
         For Each oNode As TreeNode In TreeView.Nodes
             Dim bIsPoint As Boolean
@@ -90,14 +91,12 @@ Public Class Export
                 bIsPoint = False
                 sGewerk_ID = oNode.Name
             Else
+                ' Each checked child brings its trade with the trade's definitions, each trade once.
                 For Each oUnterNode As TreeNode In oNode.Nodes
-                    If oUnterNode.Checked = True Then
-                        bIsPoint = True
-                        sGewerk_ID = oUnterNode.Name
-                    End If
+                    If oUnterNode.Checked = True AndAlso sDone.Add(oUnterNode.Name) Then ExportNonSelection(oUnterNode, configID, m_dtGewerk, m_dtDefinition)
                 Next
             End If
-            ' Top nodes with nothing checked beneath them leave the ID empty and are skipped.
+            ' Top nodes that are not checked leave the ID empty and are skipped here.
             If sGewerk_ID <> String.Empty Then
                 Dim dtG = DBLayer.SelectExportGewerk(bIsPoint, sGewerk_ID)
 

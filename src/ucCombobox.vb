@@ -16,6 +16,7 @@ Public Class ucCombobox
     Protected p_ValueMember As String = "CONFIG_ID"
     Protected p_DisplayMember As String = "Display"
     Protected p_ComboboxType As Type = Type.Config
+    Protected p_SelectedValue As Object
 
     Sub New()
 
@@ -52,6 +53,7 @@ Public Class ucCombobox
             Return cbCombobox.SelectedValue
         End Get
         Set(ByVal value As Object)
+            p_SelectedValue = value
             Try
                 ' The list selects only a value of its own type, so the value is converted to the
                 ' type of the ValueMember column first.
@@ -124,8 +126,9 @@ Public Class ucCombobox
     'Data erst beim Sichbarwerden laden
     Private Sub ucConfigCombobox_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
-        ' Runs on every show and hide, reloading each time; a failed load is ignored and the old
-        ' list stays.
+        ' Runs on every show and hide, reloading each time and keeping the selection, or the value
+        ' given before the first load; a failed load is ignored and the old list stays.
+        If cbCombobox.SelectedValue IsNot Nothing Then p_SelectedValue = cbCombobox.SelectedValue
         Try
             'Datenbankabhängig ausgewählte Daten einfügen (laut Type)
             'Hier Datenbankfunktionen aufrufen
@@ -143,6 +146,7 @@ Public Class ucCombobox
                     cbCombobox.ValueMember = "Gewerk_ID"
 
             End Select
+            If p_SelectedValue IsNot Nothing Then SelectedValue = p_SelectedValue
 
         Catch ex As Exception
 

@@ -22,6 +22,8 @@ Public Class ucConfigDefinition
         If SymbPath = Functions.ImgPath Then SymbPath = DBNull.Value
         Try
             SetDefenitionEntry()
+            mDefEntry.XML_LayerSymbol = STDSymb
+            mDefEntry.XML_LayerSymbolPath = SymbPath
             DBLayer.UpdateDefinition(mDefEntry)
 
             ' This runs only after the definition itself was stored, and the path is passed

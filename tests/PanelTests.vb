@@ -84,6 +84,10 @@ Public Class PanelTests
             End Using
             Assert.Equal("2", ed.tbID.Text)
             Assert.Equal("", db.Value("select XML_LAYER from T_CONFIG_UEBERNAHME_DEFINITION where ID = 1"))
+
+            ed.cb_STDSYMB.SelectedItem = "Kein Symbol"
+            ed.btn_Save.PerformClick()
+            Assert.IsType(Of DBNull)(db.Value("select XML_StdSymb from T_CONFIG_UEBERNAHME_DEFINITION where ID = 2"))
         End Using
     End Sub
 
@@ -152,6 +156,7 @@ Public Class PanelTests
     <Fact>
     Public Sub Export_selected_checked_and_configuration()
         Dim db As New TestDb
+        db.Run("insert into T_CONFIG_UEBERNAHME_DEFINITION (ID, CONFIG_ID, GEWERK_ID, IS_POINT) values (9, 1, 1, 0)")
         Using h As New Host(db)
             Dim menu = h.Panel.UcConfig_GewerkTree
             Dim file = Path.Combine(db.Folder, "export.rce")
@@ -168,10 +173,20 @@ Public Class PanelTests
             End Using
             Assert.Equal({3}, ExportedIDs(file))
 
+            ' Ticked definitions under an unticked group: each one's trade, a trade only once.
+            h.Node("Sanitaer").Checked = False
+            For Each n As TreeNode In h.Node("Elektro").Nodes
+                n.Checked = True
+            Next
+            Using d As New Dialogs(Dialogs.FileName(file), Dialogs.Ok)
+                menu.tsmiExport.PerformClick()
+            End Using
+            Assert.Equal({1, 2, 9}, ExportedIDs(file))
+
             Using d As New Dialogs(Dialogs.FileName(file), Dialogs.Ok)
                 menu.tsmiExportConfig.PerformClick()
             End Using
-            Assert.Equal({1, 2, 3}, ExportedIDs(file))
+            Assert.Equal({1, 2, 3, 9}, ExportedIDs(file))
         End Using
     End Sub
 
@@ -332,12 +347,15 @@ Public Class PanelTests
             Dim tab = h.Panel.UcConfig_Funktionen
             h.Panel.tcView.SelectedTab = h.Panel.tbFunctions
             tab.cbAddFunc.SelectedValue = 2
+            ' Showing the tab again keeps the function's own values.
+            h.Panel.tcView.SelectedTab = h.Panel.tbBeschreib
+            h.Panel.tcView.SelectedTab = h.Panel.tbFunctions
             Assert.Equal({"Verschieben", "3"}, {tab.tbBEZEICHNUNG.Text, CStr(tab.gcbZIELGEWERK.SelectedValue)})
             tab.tbBESCHREIBUNG.Text = "geaendert"
             Using d As New Dialogs(Dialogs.Ok)
                 tab.bSave.PerformClick()
             End Using
-            Assert.Equal("geaendert", db.Value("select ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 2"))
+            Assert.Equal({"1|1|3|geaendert"}, db.Rows("select CONFIG_ID, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 2"))
 
             Using d As New Dialogs(Sub(f)
                                        Dim dlg = DirectCast(f, dNeuAddFunc)
@@ -356,6 +374,13 @@ Public Class PanelTests
             End Using
             Assert.Equal({"3|1|Verschieben|Neuer Name|1|3|ATT2|geaendert"}, db.Rows("select ID, CONFIG_ID, ADDFUNC_BEZEICHNUNG, ADDFUNC_FUNCNAME, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_REPLACEATTRIBUTE, ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 3"))
             Assert.Equal(3, tab.cbAddFunc.SelectedValue)
+
+            h.Panel.cb_Beschreib.SelectedValue = 2
+            Using d As New Dialogs(Sub(f) DirectCast(f, dNeuAddFunc).OK_Button.PerformClick())
+                tab.bNeuBeschreib.PerformClick()
+            End Using
+            Assert.Equal({"4|2"}, db.Rows("select ID, CONFIG_ID from T_ADDFUNC where ID = 4"))
+            Assert.Equal(4, tab.cbAddFunc.SelectedValue)
         End Using
     End Sub
 
