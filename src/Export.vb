@@ -84,34 +84,13 @@ Public Class Export
         Dim sDone As New HashSet(Of String)
 
         For Each oNode As TreeNode In TreeView.Nodes
-            Dim bIsPoint As Boolean
-            Dim sGewerk_ID = String.Empty
             ' A checked top node is exported as a whole, and its children are not examined.
             If oNode.Checked = True Then
-                bIsPoint = False
-                sGewerk_ID = oNode.Name
+                ExportNonSelection(oNode, configID, m_dtGewerk, m_dtDefinition)
             Else
                 ' Each checked child brings its trade with the trade's definitions, each trade once.
                 For Each oUnterNode As TreeNode In oNode.Nodes
                     If oUnterNode.Checked = True AndAlso sDone.Add(oUnterNode.Name) Then ExportNonSelection(oUnterNode, configID, m_dtGewerk, m_dtDefinition)
-                Next
-            End If
-            ' Top nodes that are not checked leave the ID empty and are skipped here.
-            If sGewerk_ID <> String.Empty Then
-                Dim dtG = DBLayer.SelectExportGewerk(bIsPoint, sGewerk_ID)
-
-                If m_dtGewerk.Columns.Count = 0 Then m_dtGewerk = dtG.Clone()
-                For Each drG As DataRow In dtG.Rows
-                    m_dtGewerk.ImportRow(drG)
-                Next
-
-                For Each drG As DataRow In dtG.Rows
-                    Dim dtD As New DataTable()
-                    dtD = DBLayer.SelectExportDefinition(configID, CInt(drG("GEWERK_ID")), -1)
-                    If m_dtDefinition.Columns.Count = 0 Then m_dtDefinition = dtD.Clone
-                    For Each drD As DataRow In dtD.Rows
-                        m_dtDefinition.ImportRow(drD)
-                    Next
                 Next
             End If
         Next

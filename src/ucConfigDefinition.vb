@@ -16,14 +16,8 @@ Public Class ucConfigDefinition
         Dim XML_Layer_Color As String = lXML_LAYER_COLOR.BackColor.R & ";" & lXML_LAYER_COLOR.BackColor.G & ";" & lXML_LAYER_COLOR.BackColor.B
         Dim XML_SymbolColor As String = lXML_SYMBTRANSPARENTCOLORColor.BackColor.R & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.G & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.B
 
-        Dim STDSymb As Object = cb_STDSYMB.SelectedItem
-        Dim SymbPath As Object = tbXML_SYMBOLPATH.Text
-        If STDSymb = "Kein Symbol" Then STDSymb = DBNull.Value
-        If SymbPath = Functions.ImgPath Then SymbPath = DBNull.Value
         Try
             SetDefenitionEntry()
-            mDefEntry.XML_LayerSymbol = STDSymb
-            mDefEntry.XML_LayerSymbolPath = SymbPath
             DBLayer.UpdateDefinition(mDefEntry)
 
             ' This runs only after the definition itself was stored, and the path is passed
@@ -485,6 +479,8 @@ Public Class ucConfigDefinition
         Dim XMLSymbTransparentColor As String = lXML_SYMBTRANSPARENTCOLORColor.BackColor.R & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.G & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.B
         Dim STDSymb As Object = cb_STDSYMB.SelectedItem
         Dim SymbPath As Object = tbXML_SYMBOLPATH.Text
+        If STDSymb = "Kein Symbol" Then STDSymb = DBNull.Value
+        If SymbPath = Functions.ImgPath Then SymbPath = DBNull.Value
 
         mDefEntry.ID = tbID.Text
         mDefEntry.ConfigID = ccbConfigID.SelectedValue
