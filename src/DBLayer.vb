@@ -184,8 +184,7 @@ Public Class DBLayer
                 retValue.Columns.Add("Display")
                 For Each row As DataRow In retValue.Rows
                     ' A DBNull in ID, ADDFUNC_FUNCNAME or ADDFUNC_BEZEICHNUNG makes these
-                    ' conversions throw. The whole result is then dropped and Nothing is returned
-                    ' without a message.
+                    ' conversions throw. The message is shown and Nothing is returned.
                     Dim id As Integer = CInt(row("ID"))
                     Dim functionname = CStr(row("ADDFUNC_FUNCNAME"))
                     Dim bezeichnung = CStr(row("ADDFUNC_BEZEICHNUNG"))
@@ -201,6 +200,7 @@ Public Class DBLayer
                 r("ADDFUNC_FUNCNAME") = ""
                 retValue.Rows.InsertAt(r, 0)
             Catch ex As Exception
+                MsgBox("Fehler bei der Datenbankabfrage: " & vbNewLine & tmpSQL & vbNewLine + vbNewLine + ex.ToString, MsgBoxStyle.Exclamation, "Fehler...")
                 retValue = Nothing
                 Exit Function
 
@@ -278,7 +278,7 @@ Public Class DBLayer
             'Statement erstellen
             Dim tmpSQL As String = "select * " & vbNewLine
             tmpSQL &= "from " & cT_ADDFUNC & vbNewLine
-
+            tmpSQL &= "where " & If(whereID, "ID", "CONFIG_ID") & " = " & ConfigID
 
             Try
                 retValue = DataSource.RunQuery(tmpSQL)
@@ -367,12 +367,13 @@ Public Class DBLayer
                     Dim obergruppe = CStr(row("GEWERK_OBERGRUPPE"))
                     Dim untergruppe = CStr(row("GEWERK_UNTERGRUPPE"))
 
-                    ' Display reads "Obergruppe - Untergruppe (ID)". A null group name throws, and
-                    ' Nothing is returned without a message.
+                    ' Display reads "Obergruppe - Untergruppe (ID)". A null group name throws, the
+                    ' message is shown and Nothing is returned.
                     row("Display") = obergruppe & " - " & untergruppe & " (" & CStr(id) & ")"
                 Next
                 Return retValue
             Catch ex As Exception
+                MsgBox("Fehler bei der Datenbankabfrage: " & vbNewLine & tmpSQL & vbNewLine + vbNewLine + ex.ToString, MsgBoxStyle.Exclamation, "Fehler...")
                 retValue = Nothing
                 Exit Function
 
@@ -522,7 +523,7 @@ Public Class DBLayer
                 If Not IsDBNull(row("CONFIG_NAME2")) Then
                     name2 = CStr(row("CONFIG_NAME2"))
                     ' For example, "Standard (Variante A) (3)", or "Standard (3)" without Name2. A
-                    ' failure here returns Nothing without a message.
+                    ' failure here shows the message and returns Nothing.
                     row("Display") = name & " (" & name2 & ") (" & CStr(id) & ")"
                 Else
                     row("Display") = name & " (" & CStr(id) & ")"
@@ -531,7 +532,7 @@ Public Class DBLayer
             Next
             Return table
         Catch ex As Exception
-
+            MsgBox("Fehler bei der Datenbankabfrage: " & vbNewLine & tmpSQL & vbNewLine + vbNewLine + ex.ToString, MsgBoxStyle.Exclamation, "Fehler...")
             Return Nothing
         End Try
     End Function
@@ -565,10 +566,9 @@ Public Class DBLayer
     Public Shared Function GetNextConfigID() As Integer
         Dim tmpSQL As String = Nothing
         Dim table As DataTable = Nothing
-        ' Returns MAX(CONFIG_ID)+1, for example 12 gives 13. On an empty table MAX is NULL, and
-        ' CInt of DBNull throws. That is caught, and the method then returns Nothing, which for
-        ' Integer is 0.
-        tmpSQL = "Select MAX(CONFIG_ID) + 1 as CONFIG_ID from " & cT_CONFIG_UEBERNAHME_BESCHREIB
+        ' Returns MAX(CONFIG_ID)+1, for example 12 gives 13. On an empty table isnull turns the
+        ' max into 0, so the first ID is 1.
+        tmpSQL = "Select isnull(MAX(CONFIG_ID), 0) + 1 as CONFIG_ID from " & cT_CONFIG_UEBERNAHME_BESCHREIB
         Try
             table = DataSource.RunQuery(tmpSQL)
             If Not table Is Nothing Then
@@ -684,11 +684,10 @@ Public Class DBLayer
         End Try
     End Function
     ''' <summary>
-    ''' On an empty table isnull turns the max into 0, so the first ID is 1. This query names the
-    ''' eldatia schema directly and does not use cT_CONFIG_UEBERNAHME_BESCHREIB.
+    ''' On an empty table isnull turns the max into 0, so the first ID is 1.
     ''' </summary>
     Public Shared Function GetNewConfigID() As Integer
-        Dim sql = "select isnull(max(config_id),0)+1 from eldatia.T_CONFIG_UEBERNAHME_BESCHREIB"
+        Dim sql = "select isnull(max(config_id),0)+1 from " & cT_CONFIG_UEBERNAHME_BESCHREIB
 
         Dim result = DataSource.GetValue(sql, 0)
 
@@ -709,7 +708,7 @@ Public Class DBLayer
         Dim newId = GetNewConfigID()
         If Not newId = -1 Then
 
-            Dim tmpSql As String = "insert into eldatia.T_CONFIG_UEBERNAHME_BESCHREIB " & vbNewLine
+            Dim tmpSql As String = "insert into " & cT_CONFIG_UEBERNAHME_BESCHREIB & " " & vbNewLine
             tmpSql &= "(CONFIG_ID,CONFIG_NAME1,CONFIG_NAME2,DwfExport_Enable," & vbNewLine
             tmpSql &= "DwfExport_BlockName,DwfExport_BlockLayer,DwfExport_CtbFileName," & vbNewLine
             tmpSql &= "DwfExport_IsTemplate,Cad_Structure,DwfExport_BlockPath,Execute_AddFuncs)" & vbNewLine
@@ -718,10 +717,10 @@ Public Class DBLayer
             tmpSql &= "select " & newId & ",CONFIG_NAME1 + '_Kopie',CONFIG_NAME2,DwfExport_Enable," & vbNewLine
             tmpSql &= "DwfExport_BlockName,DwfExport_BlockLayer,DwfExport_CtbFileName," & vbNewLine
             tmpSql &= "DwfExport_IsTemplate,Cad_Structure,DwfExport_BlockPath,Execute_AddFuncs" &
-                " from eldatia.T_CONFIG_UEBERNAHME_BESCHREIB where config_id = " & oldId & vbNewLine
+                " from " & cT_CONFIG_UEBERNAHME_BESCHREIB & " where config_id = " & oldId & vbNewLine
             DataSource.RunQuery(tmpSql)
 
-            tmpSql = "insert into [ELDATIA].[T_CONFIG_UEBERNAHME_DEFINITION]"
+            tmpSql = "insert into " & cT_CONFIG_UEBERNAHME_DEFINITION
             tmpSql &= "(" & vbNewLine
             tmpSql &= "	ID,CONFIG_ID,GEWERK_ID,FUNCTIONNAME,OBJECTTYP,OBJECTLAYER,OBJECT_IDTYP," & vbNewLine
             tmpSql &= "	OBJECT_IDLAYER,OBJECT_IDVAR,IS_ROOM,IS_AREA,IS_LINE,IS_POINT,OTHER_ATTRIBUTES," & vbNewLine
@@ -736,18 +735,18 @@ Public Class DBLayer
             ' get 42, 43 and 44. The max is read inside the same statement, so the rows being
             ' inserted do not change it.
             tmpSql &= "	ROW_NUMBER() OVER(ORDER BY ID) +" & vbNewLine
-            tmpSql &= "	(select isnull(max(ID),0)+1 from [ELDATIA].[T_CONFIG_UEBERNAHME_DEFINITION])" & vbNewLine
+            tmpSql &= "	(select isnull(max(ID),0)+1 from " & cT_CONFIG_UEBERNAHME_DEFINITION & ")" & vbNewLine
             tmpSql &= "	," & newId & ",GEWERK_ID,FUNCTIONNAME,OBJECTTYP,OBJECTLAYER,OBJECT_IDTYP," & vbNewLine
             tmpSql &= "	OBJECT_IDLAYER,OBJECT_IDVAR,IS_ROOM,IS_AREA,IS_LINE,IS_POINT,OTHER_ATTRIBUTES," & vbNewLine
             tmpSql &= "	MAPGUIDE_EXPORT,XML_EXPORT,DWF_CTB,XML_LAYER,XML_LAYER_COLOR,XML_LAYER_ALPHA," & vbNewLine
             tmpSql &= "	XML_SymbolPath,XML_StdSymb,DWF_EXPORT,XML_LAYER_Draworder,XML_LAYER_SHOW," & vbNewLine
             tmpSql &= "	XML_LAYER_OUTLINEBOLD,DWF_Export_Blockname,DWF_Export_Blocklayer,XML_SymbFakt," & vbNewLine
             tmpSql &= "	XML_SymbTransparentColor,XML_SymbAlign,AttTranslate,OBJECT_IDVAR_HID,INCLUDE_LAYOUT" & vbNewLine
-            tmpSql &= "from [ELDATIA].[T_CONFIG_UEBERNAHME_DEFINITION]" & vbNewLine
+            tmpSql &= "from " & cT_CONFIG_UEBERNAHME_DEFINITION & vbNewLine
             tmpSql &= "where CONFIG_ID = " & oldId & vbNewLine
             DataSource.RunQuery(tmpSql)
 
-            tmpSql = "insert into [ELDATIA].[T_ADDFUNC]"
+            tmpSql = "insert into " & cT_ADDFUNC
             tmpSql &= "(" & vbNewLine
             tmpSql &= "	ID,CONFIG_ID,ADDFUNC_BEZEICHNUNG,ADDFUNC_FUNCNAME,ADDFUNC_BASISGEWERK,ADDFUNC_ZIELGEWERK,ADDFUNC_REPLACEATTRIBUTE," & vbNewLine
             tmpSql &= "	ADDFUNC_DESCRIPTION,ADDFUNC_DESTINATIONLAYER,ADDFUNC_DESTINATIONBLOCK" & vbNewLine
@@ -756,10 +755,10 @@ Public Class DBLayer
             tmpSql &= "	ROW_NUMBER() OVER(ORDER BY ID) +" & vbNewLine
             ' Add-function IDs are ROW_NUMBER plus max(ID) without the +1. With a current max of
             ' 40 and three source rows, the copies get 41, 42 and 43.
-            tmpSql &= "	(select isnull(max(ID),0) from [ELDATIA].[T_ADDFUNC])" & vbNewLine
+            tmpSql &= "	(select isnull(max(ID),0) from " & cT_ADDFUNC & ")" & vbNewLine
             tmpSql &= "	," & newId & ",ADDFUNC_BEZEICHNUNG,ADDFUNC_FUNCNAME,ADDFUNC_BASISGEWERK,ADDFUNC_ZIELGEWERK,ADDFUNC_REPLACEATTRIBUTE," & vbNewLine
             tmpSql &= "	ADDFUNC_DESCRIPTION,ADDFUNC_DESTINATIONLAYER,ADDFUNC_DESTINATIONBLOCK" & vbNewLine
-            tmpSql &= "from [ELDATIA].[T_ADDFUNC]" & vbNewLine
+            tmpSql &= "from " & cT_ADDFUNC & vbNewLine
             tmpSql &= "where CONFIG_ID = " & oldId & vbNewLine
             DataSource.RunQuery(tmpSql)
         End If
@@ -943,9 +942,8 @@ Public Class DBLayer
             ' returns True.
             If Not insertRow.RowState = DataRowState.Deleted Then
                 If IsDBNull(insertRow.Item(Column.ColumnName)) Then
-                    ' A null cell is passed as the string form of DBNull.Value, not as DBNull
-                    ' itself.
-                    val = DBNull.Value.ToString
+                    ' A null cell stays NULL.
+                    val = DBNull.Value
                 Else
 
                     val = insertRow.Item(Column.ColumnName)
@@ -986,10 +984,10 @@ Public Class DBLayer
 
         For Each dataColumn As DataColumn In insertRow.Table.Columns
             If Not insertRow.RowState = DataRowState.Deleted Then
-                ' The null test comes first. A null cell in the replaced column keeps the string
-                ' form of DBNull.Value and is not set to iD.
+                ' The null test comes first. A null cell, also in the replaced column, stays NULL
+                ' and is not set to iD.
                 If IsDBNull(insertRow.Item(dataColumn.ColumnName)) Then
-                    val = DBNull.Value.ToString
+                    val = DBNull.Value
                 ElseIf dataColumn.ColumnName.ToLower = column.ToLower Then
 
                     ' iD is passed as its decimal string, for example 17 becomes "17".
@@ -1035,7 +1033,7 @@ Public Class DBLayer
             maxID += 1
             If Not insertRow.RowState = DataRowState.Deleted Then
                 If IsDBNull(insertRow.Item(dataColumn.ColumnName)) Then
-                    val = DBNull.Value.ToString
+                    val = DBNull.Value
                 ElseIf dataColumn.ColumnName.ToLower = column.ToLower Then
 
                     val = CInt(iD) & ""
@@ -1089,9 +1087,9 @@ Public Class DBLayer
     End Function
 
     ''' <summary>
-    ''' Matches on ID. ADDFUNC_DESTINATIONLAYER and ADDFUNC_DESTINATIONBLOCK are left as they are.
+    ''' Matches on ID.
     ''' </summary>
-    Public Shared Function UpdateAddFunc(id As Integer, configID As Integer, bezeichnung As String, functionname As String, basisgewerk As Integer, zielgewerk As Integer, attribut As String, description As String) As Boolean
+    Public Shared Function UpdateAddFunc(id As Integer, configID As Integer, bezeichnung As String, functionname As String, basisgewerk As Integer, zielgewerk As Integer, attribut As String, description As String, destinationLayer As String, destinationBlock As String) As Boolean
 
         Dim insertManager = New InsertUpateManager(DataSource, cT_ADDFUNC)
         insertManager.AddWhereParameter("ID", id)
@@ -1102,6 +1100,8 @@ Public Class DBLayer
         insertManager.AddDataParameter("ADDFUNC_ZIELGEWERK", zielgewerk)
         insertManager.AddDataParameter("ADDFUNC_REPLACEATTRIBUTE", attribut)
         insertManager.AddDataParameter("ADDFUNC_DESCRIPTION", description)
+        insertManager.AddDataParameter("ADDFUNC_DESTINATIONLAYER", destinationLayer)
+        insertManager.AddDataParameter("ADDFUNC_DESTINATIONBLOCK", destinationBlock)
         Try
 
             insertManager.PerformUpdate()
@@ -1128,9 +1128,8 @@ Public Class DBLayer
 
                     Dim val As String
                     If IsDBNull(row(Column.ColumnName)) Then
-                        ' val is a String, so a null cell is sent as "0" and Booleans as "0" or
-                        ' "-1".
-                        val = 0
+                        ' Nothing is written as NULL; Booleans are sent as "0" or "-1".
+                        val = Nothing
                     Else
                         val = CStr(row(Column.ColumnName))
                     End If
@@ -1252,18 +1251,11 @@ Public Class DBLayer
         Dim insertManager = New InsertUpateManager(DataSource, table)
         Dim arraywhere As Array = Nothing
         ' The where argument is either a single column name or a ";"-separated list. For example,
-        ' "CONFIG_ID;ID" matches rows on CONFIG_ID only.
+        ' "CONFIG_ID;ID" matches rows on CONFIG_ID and ID.
         If where.Contains(";") Then
             arraywhere = where.Split(";")
             For x = 0 To arraywhere.Length - 1
-
-                ' In the list form, an entry exactly equal to "ID" is left out of the match. It
-                ' then falls through to the data columns and is written like any other value. The
-                ' comparison is case-sensitive. In the single-name form, "ID" is used as the match
-                ' column.
-                If arraywhere(x) <> "ID" Then
-                    insertManager.AddWhereParameter(arraywhere(x).ToString.ToLower, updateRow.Item(arraywhere(x)))
-                End If
+                insertManager.AddWhereParameter(arraywhere(x).ToString.ToLower, updateRow.Item(arraywhere(x)))
             Next
         Else
             insertManager.AddWhereParameter(where.ToLower, updateRow(where))
@@ -1277,17 +1269,17 @@ Public Class DBLayer
                 If Not insertManager.DataParameters.ContainsKey(Column.ColumnName.ToLower) Then
 
                     Dim val As Object
-                    ' A null cell is written as 0. A value whose string form is "True" becomes 1,
-                    ' and "False" becomes 0.
+                    ' A null cell stays NULL. A value whose string form is "True" becomes -1, and
+                    ' "False" becomes 0.
                     If IsDBNull(updateRow.Item(Column.ColumnName)) Then
-                        val = 0
+                        val = DBNull.Value
                     Else
                         val = updateRow.Item(Column.ColumnName)
                     End If
                     If val.ToString = "False" Then
                         val = 0
                     ElseIf val.ToString = "True" Then
-                        val = 1
+                        val = -1
                     End If
 
 

@@ -113,10 +113,12 @@ Public Class Export
         m_dtDefinition = DBLayer.SelectExportDefinition(configID, -1, -1)
         m_dtAddFunc = DBLayer.SelectAddFuncByConfigID(configID, False)
         Dim dtGewerk As New DataTable
+        Dim sDone As New HashSet(Of String)
 
         ' Trades are derived from the definitions, so only trades with a definition in this
-        ' configuration are exported.
+        ' configuration are exported, each once.
         For Each drD As DataRow In m_dtDefinition.Rows
+            If Not sDone.Add(CStr(drD("GEWERK_ID"))) Then Continue For
             dtGewerk = DBLayer.SelectExportGewerk(True, CStr(drD("GEWERK_ID")))
             If m_dtGewerk.Columns.Count = 0 Then m_dtGewerk = dtGewerk.Clone()
             For Each drG As DataRow In dtGewerk.Rows

@@ -96,7 +96,8 @@ Public Class dImportOverwrite
 
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles Yes_Button.Click
 
-        If Me.chbDelete.Checked Then
+        ' "Neue ID" disables the delete box but leaves its tick, so the tick counts only without it.
+        If Me.chbDelete.Checked AndAlso Not Me.chbNewID.Checked Then
             Me.DeleteUpdate()
             ' DeleteUpdate has already re-inserted every Gewerk row; this then updates only the
             ' ticked Gewerk rows.

@@ -46,8 +46,9 @@ Public Class dNeuAddFunc
 
     Private Sub dgvVorlage_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvVorlage.CellClick
 
-        ' Only the button column copies a row. Clicks on other cells change nothing.
-        If e.ColumnIndex = Me.colSetVorlage.Index Then
+        ' Only the button column copies a row. Clicks on other cells and on the header (row
+        ' index -1) change nothing.
+        If e.ColumnIndex = Me.colSetVorlage.Index AndAlso e.RowIndex >= 0 Then
             Dim row As DataGridViewRow = Me.dgvVorlage.Rows(e.RowIndex)
             ' Template values replace every field, including the configuration passed to the
             ' constructor. Empty cells give "" or 0.

@@ -18,8 +18,11 @@ Public Class dNeuBeschreib
         Dim DEXBLPA As String = tb_DWFEXPORT_BLOCKPATH.Text
         Dim Execute_AddFuncs As String = tb_Execute_AddFuncs.Text
 
-        ' Text is converted to Integer implicitly, so empty or non-numeric input throws here.
-        ConfigID = tbConfigID.Text
+        ' Empty or non-numeric input is refused with a message; the dialog stays open.
+        If Not Integer.TryParse(tbConfigID.Text, ConfigID) Then
+            MsgBox("Die CONFIG_ID muss eine ganze Zahl sein.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler...")
+            Exit Sub
+        End If
 
         ' Checked again here because the warning on leaving the field does not stop OK from being
         ' pressed.
@@ -45,7 +48,10 @@ Public Class dNeuBeschreib
     ''' ID field.
     ''' </summary>
     Private Sub tbConfigID_TextChanged(sender As Object, e As EventArgs) Handles tbConfigID.LostFocus
-        If Not IsConfigIDNotTaken(tbConfigID.Text) Then
+        ' Empty or non-numeric input is only marked red here; OK reports it.
+        If Not Integer.TryParse(tbConfigID.Text, Nothing) Then
+            tbConfigID.BackColor = Color.Red
+        ElseIf Not IsConfigIDNotTaken(tbConfigID.Text) Then
             MsgBox("Die CONFIG_ID wurde bereits vergeben, bitte wählen Sie eine andere CONFIG_ID.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Dopplte CONFIG_ID")
             tbConfigID.BackColor = Color.Red
         Else

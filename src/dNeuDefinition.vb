@@ -24,8 +24,12 @@ Public Class dNeuDefinition
     End Sub
 
     Private Sub bOK_Click(sender As Object, e As EventArgs) Handles bOK.Click
-        ' Saved before Reload so listeners that reload find the new row; no selection converts to
-        ' 0.
+        ' Without a trade the dialog stays open.
+        If gcbGewerk.SelectedValue Is Nothing Then
+            MsgBox("Bitte wählen Sie ein Gewerk aus.", MsgBoxStyle.Exclamation, "Fehler...")
+            Exit Sub
+        End If
+        ' Saved before Reload so listeners that reload find the new row.
         DBLayer.InsertNeuDefinition(m_ID, CType(gcbGewerk.SelectedValue, Int32), m_Config_ID)
 
         RaiseEvent Reload(m_Config_ID, m_ID, CType(gcbGewerk.SelectedValue, Int32))

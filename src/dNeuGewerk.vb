@@ -67,8 +67,10 @@ Public Class dNeuGewerk
     Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
 
         ' The red background set in tbGewerkID_TextChanged is the only duplicate-ID check made
-        ' before saving.
-        If tbGewerkID.BackColor = Color.Red Then
+        ' before saving; an empty ID is refused first.
+        If tbGewerkID.Text = "" Then
+            MsgBox("Geben Sie bitte eine GEWERK_ID ein.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler...")
+        ElseIf tbGewerkID.BackColor = Color.Red Then
             MsgBox("Die von Ihnen angegebene GEWERK_ID ist bereitsvorhanden!" & vbNewLine &
                    "Geben Sie bitte eine andere GEWERK_ID ein.",
                    MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly,
@@ -115,7 +117,7 @@ Public Class dNeuGewerk
 
     Private Sub tbGewerkID_TextChanged(sender As Object, e As EventArgs) Handles tbGewerkID.TextChanged
 
-        If DBLayer.SelectGewerkIDExist(tbGewerkID.Text).Rows.Count > 0 Then
+        If tbGewerkID.Text <> "" AndAlso DBLayer.SelectGewerkIDExist(tbGewerkID.Text).Rows.Count > 0 Then
             tbGewerkID.BackColor = Color.Red
         Else
             tbGewerkID.BackColor = SystemColors.Window

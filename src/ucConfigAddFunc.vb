@@ -46,7 +46,7 @@ Public Class ucConfigAddFunc
 
             Dim dt As DataTable = DBLayer.SelectAddFuncByConfigID(CInt(cbAddFunc.SelectedValue), True)
 
-            If m_dtAddFunc.Rows.Count = 0 Then
+            If dt.Rows.Count = 0 Then
                 Return
             End If
 
@@ -54,9 +54,7 @@ Public Class ucConfigAddFunc
             tbID.Text = dr.Item("ID").ToString
             ccbConfigID.SelectedValue = dr.Item("CONFIG_ID").ToString
             tbBEZEICHNUNG.Text = dr.Item("ADDFUNC_BEZEICHNUNG").ToString
-            ' CStr throws on a database null, unlike ToString, and the fill then stops in the
-            ' Catch below.
-            tbNAME.Text = CStr(dr.Item("ADDFUNC_FUNCNAME"))
+            tbNAME.Text = dr.Item("ADDFUNC_FUNCNAME").ToString
 
             gcbBASISGEWERK.SelectedValue = dr.Item("ADDFUNC_BASISGEWERK")
             gcbZIELGEWERK.SelectedValue = dr.Item("ADDFUNC_ZIELGEWERK")
@@ -121,7 +119,7 @@ Public Class ucConfigAddFunc
             Dim attribut As String = tbATTRIBUT.Text
             Dim besc As String = tbBESCHREIBUNG.Text
 
-            If DBLayer.UpdateAddFunc(id, configid, bez, name, basis, ziel, attribut, besc) Then
+            If DBLayer.UpdateAddFunc(id, configid, bez, name, basis, ziel, attribut, besc, tb_ADDFUNC_DESTINATIONLAYER.Text, tb_ADDFUNC_DESTINATIONBLOCK.Text) Then
                 SetColor()
                 SetCurrentText()
 
@@ -212,14 +210,14 @@ Public Class ucConfigAddFunc
     'Fragt ob bei einer Änderung gespeichert werden soll oder nicht
     Public Function DoSave() As Boolean
         ' True lets the caller go on: Yes saves, No discards by resetting colours and baseline.
-        ' Only Cancel returns False.
+        ' Cancel returns False, and so does Yes when the save failed and the changes remain.
         DoSave = False
         Select Case MsgBox("Es wurden Änderungen vorgenommen die noch nicht gespeichert wurden!" & vbCrLf _
                     & "Wollen Sie die Änderungen speichern?", MsgBoxStyle.YesNoCancel, "Speichern?")
 
             Case MsgBoxResult.Yes
                 bSave.PerformClick()
-                DoSave = True
+                DoSave = CheckChange()
             Case MsgBoxResult.Cancel
                 DoSave = False
             Case Else

@@ -96,10 +96,10 @@ Public Class ucConfigBeschreib
                 upper = arrFuncs.Length - 1
 
                 ' The outer loop follows the stored string, so the selected list keeps the saved
-                ' order.
+                ' order. Keys must match whole, so ID 1 does not take 12 or 21.
                 For i = 0 To upper
                     For Each item As ListViewItem In lvAllFunctions.Items
-                        If item.Name.Contains(arrFuncs(i)) Then
+                        If item.Name = arrFuncs(i) Then
                             lvSelectedFunctions.Items.Add(item.Name, item.Text, "")
                         End If
                     Next

@@ -7,8 +7,8 @@ Public Class ucConfigDefinition
     Public Event UpdateSymbols()
     ''' <summary>
     ''' The order matters. CheckText fills in defaults, the entry is built and stored, and only then
-    ''' are the colours and the snapshot reset. If any step throws, the message is shown and no new
-    ''' snapshot is taken, so the panel still reports unsaved changes.
+    ''' are the colours and the snapshot reset. If any step throws or the update fails, the message
+    ''' is shown and no new snapshot is taken, so the panel still reports unsaved changes.
     ''' </summary>
     Private Sub bSave_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         CheckText()
@@ -18,7 +18,7 @@ Public Class ucConfigDefinition
 
         Try
             SetDefenitionEntry()
-            DBLayer.UpdateDefinition(mDefEntry)
+            If Not DBLayer.UpdateDefinition(mDefEntry) Then Exit Sub
 
             ' This runs only after the definition itself was stored, and the path is passed
             ' exactly as typed.
@@ -114,6 +114,8 @@ Public Class ucConfigDefinition
             End If
 
         Catch ex As Exception
+            ' The old picture is disposed already, so it leaves the picture box.
+            pbSymbol.Image = Nothing
             MsgBox("Fehler beim Anzeigen des Symbols!", MsgBoxStyle.Exclamation, "Fehler...")
         End Try
 
@@ -258,6 +260,10 @@ Public Class ucConfigDefinition
                     tG = tab(1)
                     tB = tab(2)
                 Else
+                    ' No stored colour is black, not the layer colour read above.
+                    tR = 0
+                    tG = 0
+                    tB = 0
                     lXML_SYMBTRANSPARENTCOLORColor.Text = "Keine"
                     lXML_SYMBTRANSPARENTCOLORColor.BackColor = Color.FromName("Control")
                 End If
@@ -430,7 +436,7 @@ Public Class ucConfigDefinition
         cb_XML_LAYER_SHOW.Checked = False
         cb_XML_LAYER_OUTLINEBOLD.Checked = False
         nudSymbFaktor.Value = 0
-        lXML_LAYER_COLOR.Text = "R:0 G:0 B:0"
+        lXML_SYMBTRANSPARENTCOLORColor.Text = "R:0 G:0 B:0"
         cbATTTRANSLATE.Checked = False
         SetColor()
     End Sub
@@ -439,7 +445,7 @@ Public Class ucConfigDefinition
         ' load, so SelectedValue is not Nothing when copied into mDefEntry.
         If cbOBJECTTYP.SelectedIndex = -1 Then cbOBJECTTYP.SelectedIndex = 0
         If cbOBJECT_IDTYP.SelectedIndex = -1 Then cbOBJECT_IDTYP.SelectedIndex = 0
-        If lXML_LAYER_COLOR.Text = "" Or lXML_LAYER_ALPHA.Text.ToLower = "keine" Then lXML_LAYER_COLOR.Text = "0;0;0"
+        If lXML_LAYER_COLOR.Text = "" Or lXML_LAYER_COLOR.Text.ToLower = "keine" Then lXML_LAYER_COLOR.Text = "0;0;0"
         If uccSymbAlignment.SelectedIndex = -1 Then uccSymbAlignment.SelectedIndex = 0
         If lXML_SYMBTRANSPARENTCOLORColor.Text = "" Or lXML_SYMBTRANSPARENTCOLORColor.Text.ToLower = "keine" Then lXML_SYMBTRANSPARENTCOLORColor.Text = "0;0;0"
 
@@ -514,15 +520,15 @@ Public Class ucConfigDefinition
     End Sub
 
     ''' <summary>
-    ''' Returns True when the caller may go on (saved or discarded) and False on Cancel. Yes returns
-    ''' True even when the save fails, because bSave_Click reports its own errors.
+    ''' Returns True when the caller may go on (saved or discarded) and False on Cancel, or on Yes
+    ''' when the save failed: bSave_Click reports its own errors and keeps the changes.
     ''' </summary>
     Public Function DoSave() As Boolean
         DoSave = False
         Dim msg As MsgBoxResult = MsgBox("Es wurden Änderungen vorgenommen die noch nicht gespeichert wurden!" & vbNewLine & "Wollen Sie die Änderungen speichern?", MsgBoxStyle.YesNoCancel, "Speichern?")
         If msg = MsgBoxResult.Yes Then
             btn_Save.PerformClick()
-            Return True
+            Return CheckChange(Me)
         ElseIf msg = MsgBoxResult.Cancel Then
             Return False
         Else

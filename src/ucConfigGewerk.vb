@@ -39,9 +39,15 @@ Public Class ucConfigGewerk
     End Sub
 
     Private Sub bNew_Click(sender As Object, e As EventArgs) Handles bNew.Click
-        Dim ind = dgvGewerke.SelectedCells(0).RowIndex
-        Dim dNProp As New dNeuGewerk(m_dt.Rows(ind))
-        dNProp.ShowDialog()
+        If dgvGewerke.SelectedCells.Count = 0 Then
+            MsgBox("Sie haben kein Gewerk ausgewählt", MsgBoxStyle.Exclamation, "Fehler...")
+            Return
+        End If
+        ' The grid may be sorted or filtered, so the row is taken from the grid row's own item.
+        Dim row As DataRow = CType(dgvGewerke.SelectedCells(0).OwningRow.DataBoundItem, DataRowView).Row
+        Using dNProp As New dNeuGewerk(row)
+            dNProp.ShowDialog()
+        End Using
     End Sub
 
     Private Sub bSpeichern_Click(sender As Object, e As EventArgs) Handles bSpeichern.Click

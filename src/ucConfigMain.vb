@@ -267,11 +267,10 @@ Public Class ucConfigMain
     End Sub
 
     Private Sub tsmiCloudExportAuswahl_Click(sender As Object, e As EventArgs)
-        ' GetTempFileName creates an empty file. Only its directory is used.
-        Dim tempDir As String = Path.GetDirectoryName(Path.GetTempFileName())
+        Dim tempDir As String = Path.GetTempPath()
         Dim name As String = cb_Beschreib.Text
-        ' The name is the configuration text, then a 14-digit timestamp, then ".rce".
-        Dim strFile = Path.ChangeExtension(Path.Combine(tempDir, name & Now.ToString("yyyyMMddhhmmss")), ".rce")
+        ' The name is the configuration text, then a 14-digit timestamp (24-hour clock), then ".rce".
+        Dim strFile = Path.ChangeExtension(Path.Combine(tempDir, name & Now.ToString("yyyyMMddHHmmss")), ".rce")
 
         Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
         Dim exportType As Export.ExportType = Export.ExportType.Selected
@@ -300,7 +299,7 @@ Public Class ucConfigMain
     End Sub
 
     Private Sub tsmiCloudExportKonfiguration_Click(sender As Object, e As EventArgs)
-        Dim strFile = Path.ChangeExtension(Path.Combine(Path.GetDirectoryName(Path.GetTempFileName()), cb_Beschreib.Text & Now.ToString("yyyyMMddhhmmss")), ".rce")
+        Dim strFile = Path.ChangeExtension(Path.Combine(Path.GetTempPath(), cb_Beschreib.Text & Now.ToString("yyyyMMddHHmmss")), ".rce")
         Dim configID As Integer = CInt(cb_Beschreib.SelectedValue)
 
         Dim exported As New Export(UcConfig_GewerkTree.trvGewerke, configID, strFile, Export.ExportType.Config, True)
@@ -536,11 +535,13 @@ Public Class ucConfigMain
             Dim ds As ISH.XMLStructure.ISHDataSource
             If Functions.DBPath.EndsWith(".sqldef") Then
                 Dim builder As New System.Data.Common.DbConnectionStringBuilder()
-                builder.ConnectionString = ReadSQLDEF(Functions.DBPath)
+                Dim connectionString As String = ReadSQLDEF(Functions.DBPath)
 
 
-                ' ReadSQLDEF returns the text "Fehler" when the file cannot be read.
-                If builder.ConnectionString = "Fehler" Then Return False
+                ' ReadSQLDEF returns the text "Fehler" when the file cannot be read; it has shown
+                ' its message, and the text is no connection string.
+                If connectionString = "Fehler" Then Return False
+                builder.ConnectionString = connectionString
                 Try
                     ' Each of these keys must be in the connection string. A missing one makes the
                     ' indexer throw, which is reported below.
@@ -606,5 +607,6 @@ Public Class ucConfigMain
             ' ConfigID.
             RaiseEvent NeuBeschreib_Closed(frmNewConfig, New FormClosedEventArgs(CloseReason.None))
         End If
+        frmNewConfig.Dispose()
     End Sub
 End Class

@@ -64,15 +64,16 @@ Partial Public Class ucConfigTree
                 tn.Checked = False
             Next
         Else
-            For Each tn As TreeNode In e.Node.Nodes
-                ' Prüfen, ob der Parent-Node bereits selected ist
-                ' Nein -> Ok, selektionieren
-                ' Ja -> Selection des TreeNodes verhindern
-                If e.Node.Parent IsNot Nothing Then
-                    If e.Node.Parent.Checked = True Then
-                        e.Cancel = True
-                    End If
+            ' Prüfen, ob der Parent-Node bereits selected ist
+            ' Nein -> Ok, selektionieren
+            ' Ja -> Selection des TreeNodes verhindern
+            If e.Node.Parent IsNot Nothing Then
+                If e.Node.Parent.Checked = True Then
+                    e.Cancel = True
+                    Exit Sub
                 End If
+            End If
+            For Each tn As TreeNode In e.Node.Nodes
                 ' The same cascade applies here, so checking a node checks every descendant.
                 tn.Checked = True
             Next

@@ -24,7 +24,9 @@ Public Class DataTests
     <Fact>
     Public Sub CopyBeschreib_copies_under_new_ids()
         Dim db As New TestDb
-        db.Connect()
+        ' A database whose tables are not under ELDATIA: 'main' is SQLite's own name for the file.
+        DBLayer.DataSource = New ISHAccessDS With {.AccessMDB = db.File}
+        DBLayer.InitTablesnames("main")
         Assert.Equal(3, DBLayer.CopyBeschreib(1))
         Assert.Equal("Standard_Kopie", db.Value("select CONFIG_NAME1 from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 3"))
         ' Definitions: max ID 4, so the three copies get 6, 7, 8; extra functions: max 2 gives 3, 4.
@@ -71,8 +73,9 @@ Public Class DataTests
         Assert.Equal(-1, db.Value("select CHECKDOUBLEID from T_GEWERK where GEWERK_ID = 5"))
 
         trades.Rows(0)("TO_LAYER") = "E_NEU"
+        trades.Rows(0)("GEWERK_UNTERGRUPPE") = DBNull.Value
         Assert.True(DBLayer.UpdateGewerke(trades.Rows(0)))
-        Assert.Equal("E_NEU", db.Value("select TO_LAYER from T_GEWERK where GEWERK_ID = 1"))
+        Assert.Equal({"E_NEU|null"}, db.Rows("select TO_LAYER, typeof(GEWERK_UNTERGRUPPE) from T_GEWERK where GEWERK_ID = 1"))
 
         Assert.True(DBLayer.DeleteGewerke("'3', 5"))
         Assert.Equal({1, 2}, db.Ints("select GEWERK_ID from T_GEWERK order by GEWERK_ID"))
@@ -83,12 +86,14 @@ Public Class DataTests
         Dim db As New TestDb
         db.Connect()
         Assert.True(DBLayer.InsertNeuAddFunc(3, 1, "Drehen", "RotateFunc", 1, 2, "ATT3", "Dreht"))
-        Assert.True(DBLayer.UpdateAddFunc(3, 1, "Drehen", "TurnFunc", 2, 3, "ATT3", "Dreht"))
+        Assert.True(DBLayer.UpdateAddFunc(3, 1, "Drehen", "TurnFunc", 2, 3, "ATT3", "Dreht", "", ""))
         Assert.Equal("TurnFunc", db.Value("select ADDFUNC_FUNCNAME from T_ADDFUNC where ID = 3"))
         Dim names = DBLayer.SelectAddFuncNames(1)
         Assert.Equal({"", "Drehen - TurnFunc (3)", "Kopieren - CopyFunc (1)", "Verschieben - MoveFunc (2)"},
                      names.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Display"))))
         Assert.True(IsDBNull(names.Rows(0)("ID")))
+        Assert.Equal({2}, DBLayer.SelectAddFunc(2, True).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))))
+        Assert.Equal(3, DBLayer.SelectAddFunc(1, False).Rows.Count)
     End Sub
 
     <Fact>
@@ -110,6 +115,7 @@ Public Class DataTests
         For Each query In {"select ID, CONFIG_ID, GEWERK_ID, XML_StdSymb, IS_POINT from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 order by ID",
                          "select GEWERK_ID, GEWERK_UNTERGRUPPE from T_GEWERK order by GEWERK_ID",
                          "select * from T_ADDFUNC order by ID",
+                         "select ID, typeof(ADDFUNC_DESTINATIONLAYER) from T_ADDFUNC order by ID",
                          "select CONFIG_ID, CONFIG_NAME1, Execute_AddFuncs from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 1"}
             Assert.Equal(db.Rows(query), target.Rows(query))
         Next
@@ -139,9 +145,19 @@ Public Class DataTests
         db.Connect()
         Dim imported = db.Run("select * from T_ADDFUNC where ID = 2")
         imported.Rows(0)("ADDFUNC_DESCRIPTION") = "neu"
-        ' ID is left out of the match, so every extra function of CONFIG_ID 1 takes the row.
+        ' ID is part of the match, so only the row with that ID takes the values.
         Assert.True(DBLayer.UpdateImport(imported.Rows(0), DBLayer.cT_ADDFUNC, "ID;CONFIG_ID"))
-        Assert.Equal({"2|neu", "2|neu"}, db.Rows("select ID, ADDFUNC_DESCRIPTION from T_ADDFUNC"))
+        Assert.Equal({"1|Beschreibung", "2|neu"}, db.Rows("select ID, ADDFUNC_DESCRIPTION from T_ADDFUNC order by ID"))
+
+        ' A flag read as Boolean, as from a bit column, is written as -1.
+        Dim point As New DataTable
+        For Each name In {"ID", "CONFIG_ID", "GEWERK_ID"}
+            point.Columns.Add(name)
+        Next
+        point.Columns.Add("IS_POINT", GetType(Boolean))
+        point.Rows.Add(3, 1, 3, True)
+        Assert.True(DBLayer.UpdateImport(point.Rows(0), DBLayer.cT_CONFIG_UEBERNAHME_DEFINITION, "ID;CONFIG_ID;GEWERK_ID"))
+        Assert.Equal({"3|-1"}, db.Rows("select ID, IS_POINT from T_CONFIG_UEBERNAHME_DEFINITION where GEWERK_ID = 3"))
 
         ' ID is the first column: max 2 plus 1.
         Assert.True(DBLayer.InsertNewImportAFDEF(imported.Rows(0), DBLayer.cT_ADDFUNC, 9, "Config_ID"))

@@ -122,6 +122,8 @@ Friend Class Dialogs
     Private ReadOnly m_Answers As Queue(Of Action(Of Form))
     Private ReadOnly m_Seen As New HashSet(Of Form)
     Public ReadOnly Texts As New List(Of String)
+    ''' <summary>The first exception an answer threw: its form is cancelled and Dispose throws it, so the test fails, not waits.</summary>
+    Private m_Failure As Exception
 
     Public Sub New(ParamArray answers() As Action(Of Form))
         m_Answers = New Queue(Of Action(Of Form))(answers)
@@ -138,7 +140,14 @@ Friend Class Dialogs
                 Texts.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
                 Dim answer = If(m_Answers.Count > 0, m_Answers.Dequeue(), Reply(DialogResult.Cancel))
                 ' Later, from the message loop: a message box opened by the answer gets answered too.
-                f.BeginInvoke(Sub() answer(f))
+                f.BeginInvoke(Sub()
+                                  Try
+                                      answer(f)
+                                  Catch ex As Exception
+                                      If m_Failure Is Nothing Then m_Failure = ex
+                                      f.DialogResult = DialogResult.Cancel
+                                  End Try
+                              End Sub)
             End If
         Next
     End Sub
@@ -166,5 +175,6 @@ Friend Class Dialogs
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_Timer.Dispose()
+        If m_Failure IsNot Nothing Then Throw New InvalidOperationException("A dialog's answer failed", m_Failure)
     End Sub
 End Class

@@ -43,6 +43,8 @@ Public Class PanelTests
     <Fact>
     Public Sub Start_fills_picker_tree_and_tabs()
         Dim db As New TestDb
+        ' Its ID 12 holds the digits of the chosen 1 and 2 but is not chosen.
+        db.Run("insert into T_ADDFUNC values (12,1,'Drehen','RotateFunc',1,2,'ATT3','Dreht',null,null)")
         Using h As New Host(db)
             Assert.Equal({"Standard (Variante A)", "Zweite"}, h.Panel.cb_Beschreib.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("Display"))))
             Assert.Equal({"Elektro", "Sanitaer"}, Texts(h.Tree.Nodes))
@@ -57,6 +59,7 @@ Public Class PanelTests
     Public Sub Definition_opens_saves_and_asks_before_leaving_changes()
         Dim db As New TestDb
         Dim img = Symbols(db)
+        db.Run("update T_CONFIG_UEBERNAHME_DEFINITION set XML_SymbTransparentColor = null where ID = 1")
         Using h As New Host(db, img)
             Dim ed = h.Panel.UcConfig_Definition
             h.Open(h.Node("Steckdosen"))
@@ -66,12 +69,18 @@ Public Class PanelTests
             ed.tbOBJECTLAYER.Text = "LAYER_NEU"
             ed.cb_STDSYMB.SelectedItem = "b.png"
             ed.btn_Save.PerformClick()
-            Assert.Equal({"1|1|LAYER_NEU|b.png|32|200"}, db.Rows("select CONFIG_ID, GEWERK_ID, OBJECTLAYER, XML_StdSymb, XML_SymbAlign, XML_LAYER_ALPHA from T_CONFIG_UEBERNAHME_DEFINITION where ID = 1"))
+            Assert.Equal({"1|1|LAYER_NEU|b.png|32|200|0;0;0"}, db.Rows("select CONFIG_ID, GEWERK_ID, OBJECTLAYER, XML_StdSymb, XML_SymbAlign, XML_LAYER_ALPHA, XML_SymbTransparentColor from T_CONFIG_UEBERNAHME_DEFINITION where ID = 1"))
             Assert.Equal(1, h.Tree.SelectedNode.Tag)
             Using d As New Dialogs
                 h.Open(h.Node("Steckdosen"))
                 Assert.Empty(d.Texts)
             End Using
+            File.Delete(Path.Combine(img, "a.png"))
+            Using d As New Dialogs(Dialogs.Ok)
+                ed.cb_STDSYMB.SelectedItem = "a.png"
+                Assert.Equal({"Fehler beim Anzeigen des Symbols!"}, d.Texts)
+            End Using
+            Assert.Null(ed.pbSymbol.Image)
 
             ed.tb_XML_LAYER.Text = "UNGESPEICHERT"
             Using d As New Dialogs(Dialogs.Reply(DialogResult.Cancel))
@@ -88,6 +97,14 @@ Public Class PanelTests
             ed.cb_STDSYMB.SelectedItem = "Kein Symbol"
             ed.btn_Save.PerformClick()
             Assert.IsType(Of DBNull)(db.Value("select XML_StdSymb from T_CONFIG_UEBERNAHME_DEFINITION where ID = 2"))
+
+            ' A save that fails keeps the changes open.
+            ed.tb_XML_LAYER.Text = "GESPERRT"
+            db.Run("create trigger gesperrt before update on T_CONFIG_UEBERNAHME_DEFINITION begin select raise(abort, 'gesperrt'); end")
+            Using d As New Dialogs(Dialogs.Yes, Dialogs.Ok)
+                h.Open(h.Node("Steckdosen"))
+            End Using
+            Assert.Equal({"2", "GESPERRT"}, {ed.tbID.Text, ed.tb_XML_LAYER.Text})
         End Using
     End Sub
 
@@ -113,10 +130,13 @@ Public Class PanelTests
             h.Tree.SelectedNode = h.Node("Elektro")
             Using d As New Dialogs(Sub(f)
                                        Dim dlg = DirectCast(f, dNeuDefinition)
+                                       dlg.gcbGewerk.SelectedIndex = -1
+                                       dlg.bOK.PerformClick()
                                        dlg.gcbGewerk.SelectedValue = 3
                                        dlg.bOK.PerformClick()
-                                   End Sub)
+                                   End Sub, Dialogs.Ok)
                 menu.tsmiNeu.PerformClick()
+                Assert.Equal("Bitte wählen Sie ein Gewerk aus.", d.Texts(1))
             End Using
             Assert.Equal({"5|1|3|BLOCK"}, db.Rows("select ID, CONFIG_ID, GEWERK_ID, OBJECTTYP from T_CONFIG_UEBERNAHME_DEFINITION where ID = 5"))
             Assert.Equal(2, h.Node("Sanitaer").Nodes.Count)
@@ -147,10 +167,10 @@ Public Class PanelTests
         End Using
     End Sub
 
-    Private Shared Function ExportedIDs(file As String) As Integer()
+    Private Shared Function ExportedIDs(file As String, Optional table As String = "T_CONFIG_UEBERNAHME_DEFINITION", Optional column As String = "ID") As Integer()
         Dim ds As New DataSet
         ds.ReadXml(file, XmlReadMode.ReadSchema)
-        Return ds.Tables("T_CONFIG_UEBERNAHME_DEFINITION").Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))).OrderBy(Function(i) i).ToArray()
+        Return ds.Tables(table).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(column))).OrderBy(Function(i) i).ToArray()
     End Function
 
     <Fact>
@@ -187,6 +207,7 @@ Public Class PanelTests
                 menu.tsmiExportConfig.PerformClick()
             End Using
             Assert.Equal({1, 2, 3, 9}, ExportedIDs(file))
+            Assert.Equal({1, 2, 3}, ExportedIDs(file, "T_GEWERK", "GEWERK_ID"))
         End Using
     End Sub
 
@@ -273,7 +294,11 @@ Public Class PanelTests
     <Fact>
     Public Sub Import_inserts_under_a_new_configuration()
         Dim db As New TestDb
-        Using h = Reimport(db, "select 1", Overwrite(Sub(dlg) dlg.chbNewID.Checked = True), Dialogs.Ok)
+        ' Delete ticked first stays ticked, but disabled, once "new ID" is ticked.
+        Using h = Reimport(db, "select 1", Overwrite(Sub(dlg)
+                                                         dlg.chbDelete.Checked = True
+                                                         dlg.chbNewID.Checked = True
+                                                     End Sub), Dialogs.Ok)
             Assert.Equal("Standard", db.Value("select CONFIG_NAME1 from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 3"))
             Assert.Equal(3, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 3").Length)
             Assert.Equal({3, 4}, db.Ints("select ID from T_ADDFUNC where CONFIG_ID = 3 order by ID"))
@@ -287,14 +312,17 @@ Public Class PanelTests
             Using d As New Dialogs(Sub(f)
                                        Dim dlg = DirectCast(f, dNeuBeschreib)
                                        Assert.Equal("3", dlg.tbConfigID.Text)
+                                       dlg.tbConfigID.Text = ""
+                                       dlg.bInsert.PerformClick()
                                        dlg.tbConfigID.Text = "1"
                                        dlg.bInsert.PerformClick()
                                        dlg.tbConfigID.Text = "3"
                                        dlg.tbCONFIG_NAME1.Text = "Neu"
                                        dlg.bInsert.PerformClick()
-                                   End Sub, Dialogs.Ok)
+                                   End Sub, Dialogs.Ok, Dialogs.Ok)
                 h.Panel.btn_NewConfig.PerformClick()
-                Assert.StartsWith("Die CONFIG_ID wurde bereits vergeben", d.Texts(1))
+                Assert.Equal("Die CONFIG_ID muss eine ganze Zahl sein.", d.Texts(1))
+                Assert.StartsWith("Die CONFIG_ID wurde bereits vergeben", d.Texts(2))
             End Using
             Assert.Equal(3, h.Panel.cb_Beschreib.SelectedValue)
 
@@ -352,10 +380,11 @@ Public Class PanelTests
             h.Panel.tcView.SelectedTab = h.Panel.tbFunctions
             Assert.Equal({"Verschieben", "3"}, {tab.tbBEZEICHNUNG.Text, CStr(tab.gcbZIELGEWERK.SelectedValue)})
             tab.tbBESCHREIBUNG.Text = "geaendert"
+            tab.tb_ADDFUNC_DESTINATIONLAYER.Text = "ZIEL"
             Using d As New Dialogs(Dialogs.Ok)
                 tab.bSave.PerformClick()
             End Using
-            Assert.Equal({"1|1|3|geaendert"}, db.Rows("select CONFIG_ID, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_DESCRIPTION from T_ADDFUNC where ID = 2"))
+            Assert.Equal({"1|1|3|geaendert|ZIEL"}, db.Rows("select CONFIG_ID, ADDFUNC_BASISGEWERK, ADDFUNC_ZIELGEWERK, ADDFUNC_DESCRIPTION, ADDFUNC_DESTINATIONLAYER from T_ADDFUNC where ID = 2"))
 
             Using d As New Dialogs(Sub(f)
                                        Dim dlg = DirectCast(f, dNeuAddFunc)
@@ -365,8 +394,10 @@ Public Class PanelTests
                                            Application.DoEvents()
                                        Loop
                                        Assert.Equal(1, dlg.dgvVorlage.Rows.Count)
-                                       GetType(dNeuAddFunc).GetMethod("dgvVorlage_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                                           Invoke(dlg, {dlg.dgvVorlage, New DataGridViewCellEventArgs(dlg.colSetVorlage.Index, 0)})
+                                       Dim cellClick = GetType(dNeuAddFunc).GetMethod("dgvVorlage_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       ' The column header first: row index -1.
+                                       cellClick.Invoke(dlg, {dlg.dgvVorlage, New DataGridViewCellEventArgs(dlg.colSetVorlage.Index, -1)})
+                                       cellClick.Invoke(dlg, {dlg.dgvVorlage, New DataGridViewCellEventArgs(dlg.colSetVorlage.Index, 0)})
                                        dlg.tbNAME.Text = ""
                                        dlg.OK_Button.PerformClick()
                                    End Sub)
@@ -381,6 +412,13 @@ Public Class PanelTests
             End Using
             Assert.Equal({"4|2"}, db.Rows("select ID, CONFIG_ID from T_ADDFUNC where ID = 4"))
             Assert.Equal(4, tab.cbAddFunc.SelectedValue)
+
+            ' Saving on leaving fails: the caller is told to stay.
+            tab.tbBESCHREIBUNG.Text = "gesperrt"
+            db.Run("create trigger gesperrt before update on T_ADDFUNC begin select raise(abort, 'gesperrt'); end")
+            Using d As New Dialogs(Dialogs.Yes, Dialogs.Ok, Dialogs.Ok)
+                Assert.False(tab.DoSave())
+            End Using
         End Using
     End Sub
 
@@ -402,22 +440,33 @@ Public Class PanelTests
             End Using
             Assert.Equal({"1|E_NEU", "2|E_LEUCHT", "3|S_WB"}, db.Rows("select GEWERK_ID, TO_LAYER from T_GEWERK order by GEWERK_ID"))
 
-            tab.dgvGewerke.CurrentCell = tab.dgvGewerke.Rows(2).Cells("GEWERK_ID")
+            tab.dgvGewerke.ClearSelection()
+            Using d As New Dialogs(Dialogs.Ok)
+                tab.bNew.PerformClick()
+                Assert.Equal({"Sie haben kein Gewerk ausgewählt"}, d.Texts)
+            End Using
+
+            ' Sorted, the grid's first row is the table's last.
+            tab.dgvGewerke.Sort(tab.dgvGewerke.Columns("GEWERK_ID"), ComponentModel.ListSortDirection.Descending)
+            tab.dgvGewerke.CurrentCell = tab.dgvGewerke.Rows(0).Cells("GEWERK_ID")
             Using d As New Dialogs(Sub(f)
                                        Dim dlg = DirectCast(f, dNeuGewerk)
                                        Assert.Equal("4", dlg.tbGewerkID.Text)
                                        Dim key As New KeyPressEventArgs("x"c)
                                        GetType(dNeuGewerk).GetMethod("tbGewerkID_KeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dlg, {dlg.tbGewerkID, key})
                                        Assert.True(key.Handled)
+                                       dlg.tbGewerkID.Text = ""
+                                       dlg.OK_Button.PerformClick()
                                        dlg.tbGewerkID.Text = "2"
                                        dlg.OK_Button.PerformClick()
                                        dlg.tbGewerkID.Text = "7"
                                        dlg.tbGewerkUnterGruppe.Text = "Duschen"
                                        dlg.cbConfig.SelectedValue = 1
                                        dlg.OK_Button.PerformClick()
-                                   End Sub, Dialogs.Ok)
+                                   End Sub, Dialogs.Ok, Dialogs.Ok)
                 tab.bNew.PerformClick()
-                Assert.StartsWith("Die von Ihnen angegebene GEWERK_ID ist bereitsvorhanden!", d.Texts(1))
+                Assert.Equal("Geben Sie bitte eine GEWERK_ID ein.", d.Texts(1))
+                Assert.StartsWith("Die von Ihnen angegebene GEWERK_ID ist bereitsvorhanden!", d.Texts(2))
             End Using
             Assert.Equal({"7|Sanitaer|Duschen|S_WB"}, db.Rows("select GEWERK_ID, GEWERK_OBERGRUPPE, GEWERK_UNTERGRUPPE, TO_LAYER from T_GEWERK where GEWERK_ID = 7"))
             Assert.Equal({5}, db.Ints("select ID from T_CONFIG_UEBERNAHME_DEFINITION where CONFIG_ID = 1 and GEWERK_ID = 7"))
