@@ -1,6 +1,5 @@
 Public Class ucConfigAddFunc
 
-    Private m_dtAddFunc As DataTable
     Private m_ConfigID As Integer
 
     Public Property ConfigID() As Integer
@@ -16,8 +15,6 @@ Public Class ucConfigAddFunc
 
 #Region "Text Befüllen"
     Public Sub InsertAddFuncInfo(dt As DataTable)
-        m_dtAddFunc = dt
-
         Try
             Dim dtGewerkIDs As DataTable = DBLayer.SelectGewerkIDs()
 
