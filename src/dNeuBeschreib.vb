@@ -1,7 +1,7 @@
 Public Class dNeuBeschreib
     Public ConfigID As Integer
 
-    Private Sub fNeuBeschreib_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dNeuBeschreib_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         tbConfigID.Text = GetNewID(MaxID.Beschreib)
         tbConfigID.BackColor = Color.Green
     End Sub
@@ -9,13 +9,13 @@ Public Class dNeuBeschreib
     Private Sub bInsert_Click(sender As Object, e As EventArgs) Handles bInsert.Click
         Dim config_Name As String = tbCONFIG_NAME1.Text
         Dim config_Name2 As String = tbCONFIG_NAME2.Text
-        Dim DEXPENA As Boolean = cbDWFEXPORT_ENABLE.Checked
-        Dim DEXBLOF As String = tbDWFEXPORT_BLOCKNAME.Text
-        Dim DEXBLOL As String = tbDWFEXPORT_BLOCKLAYER.Text
-        Dim DEXCFN As String = tbDWFEXPORT_CTBFILENAME.Text
-        Dim DEXITPL As Boolean = cb_DWFEXPORT_IsTemplate.Checked
+        Dim DwfExport_Enable As Boolean = cbDWFEXPORT_ENABLE.Checked
+        Dim DwfExport_BlockName As String = tbDWFEXPORT_BLOCKNAME.Text
+        Dim DwfExport_BlockLayer As String = tbDWFEXPORT_BLOCKLAYER.Text
+        Dim DwfExport_CtbFileName As String = tbDWFEXPORT_CTBFILENAME.Text
+        Dim DwfExport_IsTemplate As Boolean = cb_DWFEXPORT_IsTemplate.Checked
         Dim CAD_Structure As String = tb_CAD_Structure.Text
-        Dim DEXBLPA As String = tb_DWFEXPORT_BLOCKPATH.Text
+        Dim DwfExport_BlockPath As String = tb_DWFEXPORT_BLOCKPATH.Text
         Dim Execute_AddFuncs As String = tb_Execute_AddFuncs.Text
 
         ' Empty or non-numeric input is refused with a message; the dialog stays open.
@@ -28,7 +28,7 @@ Public Class dNeuBeschreib
         ' pressed.
         If IsConfigIDNotTaken(ConfigID) Then
             ' When the insert returns False, the dialog stays open.
-            If InsertNeuBeschreib(ConfigID, config_Name, config_Name2, DEXPENA, DEXBLOF, DEXBLOL, DEXCFN, DEXITPL, CAD_Structure, DEXBLPA, Execute_AddFuncs) Then
+            If InsertNeuBeschreib(ConfigID, config_Name, config_Name2, DwfExport_Enable, DwfExport_BlockName, DwfExport_BlockLayer, DwfExport_CtbFileName, DwfExport_IsTemplate, CAD_Structure, DwfExport_BlockPath, Execute_AddFuncs) Then
                 DialogResult = DialogResult.OK
                 Me.Close()
             End If
@@ -47,7 +47,7 @@ Public Class dNeuBeschreib
     ''' Runs on LostFocus, not on each keystroke, so the check happens once when the user leaves the
     ''' ID field.
     ''' </summary>
-    Private Sub tbConfigID_TextChanged(sender As Object, e As EventArgs) Handles tbConfigID.LostFocus
+    Private Sub tbConfigID_LostFocus(sender As Object, e As EventArgs) Handles tbConfigID.LostFocus
         ' Empty or non-numeric input is only marked red here; OK reports it.
         If Not Integer.TryParse(tbConfigID.Text, Nothing) Then
             tbConfigID.BackColor = Color.Red
