@@ -12,9 +12,6 @@ Public Class ucConfigDefinition
     ''' </summary>
     Private Sub bSave_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         CheckText()
-        Dim b As Integer = trb_XML_LAYER_ALPHA.Value
-        Dim XML_Layer_Color As String = lXML_LAYER_COLOR.BackColor.R & ";" & lXML_LAYER_COLOR.BackColor.G & ";" & lXML_LAYER_COLOR.BackColor.B
-        Dim XML_SymbolColor As String = lXML_SYMBTRANSPARENTCOLORColor.BackColor.R & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.G & ";" & lXML_SYMBTRANSPARENTCOLORColor.BackColor.B
 
         Try
             SetDefenitionEntry()
@@ -49,7 +46,7 @@ Public Class ucConfigDefinition
         End If
     End Sub
 
-    Private Sub lXML_SYMBTRANSPARENTCOLOR_BackColorChanged(sender As Object, e As EventArgs) Handles lXML_SYMBTRANSPARENTCOLORColor.BackColorChanged
+    Private Sub lXML_SYMBTRANSPARENTCOLORColor_BackColorChanged(sender As Object, e As EventArgs) Handles lXML_SYMBTRANSPARENTCOLORColor.BackColorChanged
         Dim tR As Integer = lXML_SYMBTRANSPARENTCOLORColor.BackColor.R
         Dim tG As Integer = lXML_SYMBTRANSPARENTCOLORColor.BackColor.G
         Dim tB As Integer = lXML_SYMBTRANSPARENTCOLORColor.BackColor.B
@@ -70,18 +67,18 @@ Public Class ucConfigDefinition
 
     ''' <summary>
     ''' The trackbar's 0..255 range matches the colour alpha range, so FromArgb gets a valid alpha.
-    ''' With ct 200 and colour 10/20/30 the label reads "A:200 R:10 G:20 B:30".
+    ''' With alpha 200 and colour 10/20/30 the label reads "A:200 R:10 G:20 B:30".
     ''' </summary>
     Private Sub trbXML_LAYER_ALPHA_ValueChanged(sender As Object, e As EventArgs) Handles trb_XML_LAYER_ALPHA.ValueChanged
-        Dim ct As Integer = trb_XML_LAYER_ALPHA.Value
+        Dim alpha As Integer = trb_XML_LAYER_ALPHA.Value
         Dim tR As Integer = lXML_LAYER_COLOR.BackColor.R
         Dim tG As Integer = lXML_LAYER_COLOR.BackColor.G
         Dim tB As Integer = lXML_LAYER_COLOR.BackColor.B
-        lXML_LAYER_ALPHA.Text = ct
-        lXML_LAYER_COLOR.Text = "A:" & ct & " R:" & tR & " G:" & tG & " B:" & tB
-        lXML_LAYER_COLOR.BackColor = Color.FromArgb(ct, tR, tG, tB)
+        lXML_LAYER_ALPHA.Text = alpha
+        lXML_LAYER_COLOR.Text = "A:" & alpha & " R:" & tR & " G:" & tG & " B:" & tB
+        lXML_LAYER_COLOR.BackColor = Color.FromArgb(alpha, tR, tG, tB)
         Dim TextColor As Color = Color.Black
-        If ct > 129 And tR < 129 And tG < 129 And tB < 129 Then TextColor = Color.White
+        If alpha > 129 And tR < 129 And tG < 129 And tB < 129 Then TextColor = Color.White
         lXML_LAYER_COLOR.ForeColor = TextColor
     End Sub
 
@@ -193,7 +190,7 @@ Public Class ucConfigDefinition
                 Dim tR As Integer = 0
                 Dim tG As Integer = 0
                 Dim tB As Integer = 0
-                Dim ct As Integer = 0
+                Dim alpha As Integer = 0
                 ' Stored as "R;G;B", for example "255;128;0" gives tR 255, tG 128, tB 0. It needs
                 ' at least three parts. A non-numeric part throws and lands in the outer Catch.
                 If Not LayerColorString = "" And LayerColorString.Contains(";") Then
@@ -207,14 +204,14 @@ Public Class ucConfigDefinition
                 End If
                 ' No stored alpha means 0, i.e. a fully transparent layer colour.
                 If Not LayerAlphaString = "" Then
-                    ct = LayerAlphaString
+                    alpha = LayerAlphaString
                 Else
-                    ct = 0
+                    alpha = 0
                 End If
-                lXML_LAYER_COLOR.Text = "A:" & ct & " R:" & tR & " G:" & tG & " B:" & tB
-                lXML_LAYER_COLOR.BackColor = Color.FromArgb(ct, tR, tG, tB)
+                lXML_LAYER_COLOR.Text = "A:" & alpha & " R:" & tR & " G:" & tG & " B:" & tB
+                lXML_LAYER_COLOR.BackColor = Color.FromArgb(alpha, tR, tG, tB)
                 ' The trackbar range is 0..255. A stored alpha outside it throws.
-                trb_XML_LAYER_ALPHA.Value = ct
+                trb_XML_LAYER_ALPHA.Value = alpha
 
                 'SymbolCombobox
                 Dim BindSRC As New BindingSource
@@ -267,7 +264,7 @@ Public Class ucConfigDefinition
                     lXML_SYMBTRANSPARENTCOLORColor.Text = "Keine"
                     lXML_SYMBTRANSPARENTCOLORColor.BackColor = Color.FromName("Control")
                 End If
-                lXML_SYMBTRANSPARENTCOLORColor.Text = "A:" & ct & " R:" & tR & " G:" & tG & " B:" & tB
+                lXML_SYMBTRANSPARENTCOLORColor.Text = "A:" & alpha & " R:" & tR & " G:" & tG & " B:" & tB
                 ' FromArgb without alpha gives an opaque colour. When the colour differs, the
                 ' BackColorChanged handler rewrites the label text as R/G/B only.
                 lXML_SYMBTRANSPARENTCOLORColor.BackColor = Color.FromArgb(tR, tG, tB)
@@ -478,7 +475,6 @@ Public Class ucConfigDefinition
         Next
     End Sub
     Private Sub SetDefenitionEntry()
-        Dim Layercolor As Integer = trb_XML_LAYER_ALPHA.Value
         ' Alpha is kept out of the colour string and stored separately from the trackbar. For
         ' example, BackColor (A 128, R 255, G 0, B 64) is saved as "255;0;64" with alpha 128.
         Dim XML_Layer_Color As String = lXML_LAYER_COLOR.BackColor.R & ";" & lXML_LAYER_COLOR.BackColor.G & ";" & lXML_LAYER_COLOR.BackColor.B
@@ -505,7 +501,7 @@ Public Class ucConfigDefinition
         mDefEntry.OtherAttributes = cb_OTHER_ATTRIBUTES.Checked
         mDefEntry.XML_Layer = tb_XML_LAYER.Text
         mDefEntry.XML_LayerColor = XML_Layer_Color
-        mDefEntry.XML_LayerAlpha = Layercolor
+        mDefEntry.XML_LayerAlpha = trb_XML_LAYER_ALPHA.Value
         mDefEntry.XML_LayerSymbolPath = SymbPath
         mDefEntry.XML_LayerSymbol = STDSymb
         mDefEntry.DWF_CTB = tbDWF_CTB.Text
@@ -540,11 +536,11 @@ Public Class ucConfigDefinition
         End If
     End Function
 
-    Private Sub lXML_LAYER_COLOR_Click(sender As Object, e As EventArgs) Handles lXML_LAYER_COLOR.DoubleClick
+    Private Sub lXML_LAYER_COLOR_DoubleClick(sender As Object, e As EventArgs) Handles lXML_LAYER_COLOR.DoubleClick
         bColor.PerformClick()
     End Sub
 
-    Private Sub lXML_SYMBTRANSPARENTCOLORColor_Click(sender As Object, e As EventArgs) Handles lXML_SYMBTRANSPARENTCOLORColor.DoubleClick
+    Private Sub lXML_SYMBTRANSPARENTCOLORColor_DoubleClick(sender As Object, e As EventArgs) Handles lXML_SYMBTRANSPARENTCOLORColor.DoubleClick
         bColorSymb.PerformClick()
     End Sub
 
