@@ -176,9 +176,6 @@ Public Class ucConfigMain
             If Not UcConfig_GewerkTree.trvGewerke.SelectedNode Is Nothing Then
                 gewerkID = UcConfig_GewerkTree.trvGewerke.SelectedNode.Name
             End If
-            If configID = 0 Then
-                configID = 0
-            End If
             RaiseEvent Reload(gewerkID, configID)
         End If
 
@@ -329,9 +326,6 @@ Public Class ucConfigMain
         Dim gewerkID As String = String.Empty
         If Not UcConfig_GewerkTree.trvGewerke.SelectedNode Is Nothing Then
             gewerkID = UcConfig_GewerkTree.trvGewerke.SelectedNode.Name
-        End If
-        If configID = 0 Then
-            configID = 0
         End If
         RaiseEvent Reload(gewerkID, configID)
 
@@ -547,7 +541,7 @@ Public Class ucConfigMain
                     ' indexer throw, which is reported below.
                     Dim servername As String = CStr(builder("Data Source"))
                     Dim DBName As String = CStr(builder("Initial Catalog"))
-                    Dim intSECU As String = CStr(builder("Integrated Security"))
+                    Dim integratedSecurity As String = CStr(builder("Integrated Security"))
                     Dim username As String = CStr(builder("User Id"))
                     Dim pw As String = CStr(builder("Password"))
 
@@ -585,16 +579,16 @@ Public Class ucConfigMain
         Return True
     End Function
 
-    Private Function ReadSQLDEF(ByVal squeldefFile As String) As String
+    Private Function ReadSQLDEF(ByVal sqldefFile As String) As String
         Try
-            Dim alles = File.ReadAllLines(squeldefFile)
+            Dim alles = File.ReadAllLines(sqldefFile)
             Dim ConnectionString As String = alles(0)
             If alles.Length >= 2 Then
                 m_Schema = alles(1)
             End If
             Return ConnectionString
         Catch ex As Exception
-            MsgBox("Fehler beim Lesen der Datei: " & vbNewLine & squeldefFile & vbNewLine & vbNewLine & ex.ToString, MsgBoxStyle.Exclamation, "Fehler...")
+            MsgBox("Fehler beim Lesen der Datei: " & vbNewLine & sqldefFile & vbNewLine & vbNewLine & ex.ToString, MsgBoxStyle.Exclamation, "Fehler...")
         End Try
         Return "Fehler"
     End Function
