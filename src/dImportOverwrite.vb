@@ -89,12 +89,12 @@ Public Class dImportOverwrite
         Me.ucImportAddFunc.cbForAll.Checked = Me.cbForAll.Checked
     End Sub
 
-    Private Sub Cancel_Button_Click(sender As Object, e As EventArgs) Handles No_Button.Click
+    Private Sub No_Button_Click(sender As Object, e As EventArgs) Handles No_Button.Click
         Me.DialogResult = DialogResult.No
         Me.Close()
     End Sub
 
-    Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles Yes_Button.Click
+    Private Sub Yes_Button_Click(sender As Object, e As EventArgs) Handles Yes_Button.Click
 
         ' "Neue ID" disables the delete box but leaves its tick, so the tick counts only without it.
         If Me.chbDelete.Checked AndAlso Not Me.chbNewID.Checked Then
@@ -153,9 +153,9 @@ Public Class dImportOverwrite
         Next
     End Sub
 
-    Private Sub InsertNewDatenAFDEF(dgv As DataGridView, dt As DataTable, tablenName As String, iD As Integer, column As String)
+    Private Sub InsertNewDatenAFDEF(dgv As DataGridView, dt As DataTable, tableName As String, iD As Integer, column As String)
         For i As Integer = 0 To dgv.Rows.Count - 1
-            DBLayer.InsertNewImportAFDEF(dt.Rows(i), tablenName, iD, column)
+            DBLayer.InsertNewImportAFDEF(dt.Rows(i), tableName, iD, column)
         Next
     End Sub
 
