@@ -955,8 +955,7 @@ Public Class DBLayer
                 ElseIf val.ToString = "True" Then
                     val = -1
                 End If
-                Dim key As String = Column.ColumnName
-                insertManager.AddDataParameter(key, val)
+                insertManager.AddDataParameter(Column.ColumnName, val)
             End If
 
         Next
@@ -991,7 +990,7 @@ Public Class DBLayer
                 ElseIf dataColumn.ColumnName.ToLower = column.ToLower Then
 
                     ' iD is passed as its decimal string, for example 17 becomes "17".
-                    val = CInt(iD) & ""
+                    val = iD & ""
                 Else
                     val = insertRow.Item(dataColumn.ColumnName)
                 End If
@@ -1001,8 +1000,7 @@ Public Class DBLayer
                     val = -1
                 End If
 
-                Dim key As String = dataColumn.ColumnName
-                insertManager.AddDataParameter(key, val)
+                insertManager.AddDataParameter(dataColumn.ColumnName, val)
             End If
         Next
         Try
@@ -1036,7 +1034,7 @@ Public Class DBLayer
                     val = DBNull.Value
                 ElseIf dataColumn.ColumnName.ToLower = column.ToLower Then
 
-                    val = CInt(iD) & ""
+                    val = iD & ""
                 ElseIf dataColumn.ColumnName = "ID" Then
                     val = maxID
 
@@ -1049,8 +1047,7 @@ Public Class DBLayer
                     val = -1
                 End If
 
-                Dim key As String = dataColumn.ColumnName
-                insertManager.AddDataParameter(key, val)
+                insertManager.AddDataParameter(dataColumn.ColumnName, val)
             End If
         Next
         Try
@@ -1140,8 +1137,7 @@ Public Class DBLayer
                     End If
 
 
-                    Dim key As String = Column.ColumnName
-                    insertManager.AddDataParameter(key, val)
+                    insertManager.AddDataParameter(Column.ColumnName, val)
                 End If
             End If
 
@@ -1283,8 +1279,7 @@ Public Class DBLayer
                     End If
 
 
-                    Dim key As String = Column.ColumnName
-                    insertManager.AddDataParameter(key.ToLower, val)
+                    insertManager.AddDataParameter(Column.ColumnName.ToLower, val)
                 End If
             End If
         Next
@@ -1425,14 +1420,14 @@ Public Class DBLayer
     End Function
 
     ''' <summary>
-    ''' Returns the largest value of column iD in tableName as a string, or "0" when the table is
-    ''' empty. It returns Nothing only if the query does not give exactly one row. Both names are
-    ''' inserted into the SQL text unchanged and must be existing identifiers. Query errors are not
-    ''' caught here.
+    ''' Returns the largest value of column columnName in tableName as a string, or "0" when the
+    ''' table is empty. It returns Nothing only if the query does not give exactly one row. Both
+    ''' names are inserted into the SQL text unchanged and must be existing identifiers. Query
+    ''' errors are not caught here.
     ''' </summary>
-    Public Shared Function CheckID(tableName As String, iD As String) As String
+    Public Shared Function CheckID(tableName As String, columnName As String) As String
         Dim result As String
-        Dim sql As String = "select ISNULL(max(" & iD & "),0) as ID from " & tableName
+        Dim sql As String = "select ISNULL(max(" & columnName & "),0) as ID from " & tableName
 
         Dim table As DataTable = DataSource.RunQuery(sql)
 
