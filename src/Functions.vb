@@ -128,7 +128,7 @@ Public Class Functions
 
         If IsDBNull(value) Then
             Return False
-        ElseIf value = CInt(0) Then
+        ElseIf value = 0 Then
             Return False
         Else
             Return True
@@ -149,9 +149,9 @@ Public Class Functions
     Public Shared Function BooleanToInteger(ByVal bool As Boolean) As Integer
         If bool Then
             ' -1 is the value CInt(True) gives in VB, so GetBoolean maps it back to True.
-            Return CInt(-1)
+            Return -1
         Else
-            Return CInt(0)
+            Return 0
         End If
     End Function
     ''' <summary>

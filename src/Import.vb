@@ -19,7 +19,6 @@ Public Class Import
         m_dtBeschreib = New DataTable()
         m_dtDefinition = New DataTable()
         m_dtAddFunc = New DataTable()
-        m_ImportDBPath = String.Empty
         m_ImportDBPath = ImportDBPath
         If Me.GetImport() Then
             MsgBox("Import erfolgreich!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
@@ -176,8 +175,7 @@ Public Class Import
         Next
 
         ' Defaults to Yes, so when nothing collides the rows are inserted without asking.
-        Dim res As New DialogResult
-        res = DialogResult.Yes
+        Dim res As DialogResult = DialogResult.Yes
         If dtBeschreib.Rows.Count <> 0 OrElse dtDefinition.Rows.Count <> 0 OrElse dtGewerk.Rows.Count <> 0 OrElse dtAddFunc.Rows.Count <> 0 Then
             Dim d As New dImportOverwrite()
             ' The dialog gets copies, so nothing it does changes the tables inserted below.

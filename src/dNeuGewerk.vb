@@ -30,15 +30,13 @@ Public Class dNeuGewerk
         ' The passed row only supplies defaults and its table; a fresh row is added on OK.
         m_dt = NewRow.Table
 
-        Dim tCHECKDOUBLEID As Boolean = GetBoolean(NewRow("CHECKDOUBLEID"))
-
         ' Setting Text raises TextChanged, so the proposed ID is checked for duplicates right
         ' away.
         tbGewerkID.Text = GetNewID(DBLayer.MaxID.Gewerk)
         tbGewerkOberGruppe.Text = GetString(NewRow("GEWERK_OBERGRUPPE"))
         tbGewerkUnterGruppe.Text = GetString(NewRow("GEWERK_UNTERGRUPPE"))
         tbToLayer.Text = GetString(NewRow("TO_LAYER"))
-        cbCheckDoubleID.Checked = tCHECKDOUBLEID
+        cbCheckDoubleID.Checked = GetBoolean(NewRow("CHECKDOUBLEID"))
 
     End Sub
 
