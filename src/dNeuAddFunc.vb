@@ -17,7 +17,7 @@ Public Class dNeuAddFunc
         dgvVorlage.DataSource = DBLayer.SelectAddFunc
     End Sub
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim NewID, ConfigID, Gewerk1, Gewerk2 As Integer
+        Dim NewID, ConfigID, Basisgewerk, Zielgewerk As Integer
         Dim Bezeichnung, Name, Attribut, Beschreibung As String
         ' Empty text boxes get their default strings first, so the defaults are both shown and
         ' saved.
@@ -28,12 +28,12 @@ Public Class dNeuAddFunc
         ConfigID = ccbConfigID.SelectedValue
         Bezeichnung = tbBEZEICHNUNG.Text
         Name = tbNAME.Text
-        Gewerk1 = gcbBasisgewerk.SelectedValue
-        Gewerk2 = gcbZielgewerk.SelectedValue
+        Basisgewerk = gcbBasisgewerk.SelectedValue
+        Zielgewerk = gcbZielgewerk.SelectedValue
         Attribut = tbATTRIBUT.Text
         Beschreibung = tbBESCHREIBUNG.Text
         DBLayer.InsertNeuAddFunc(NewID, ConfigID, Bezeichnung, _
-                                 Name, Gewerk1, Gewerk2, _
+                                 Name, Basisgewerk, Zielgewerk, _
                                  Attribut, Beschreibung)
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

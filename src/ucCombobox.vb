@@ -124,7 +124,7 @@ Public Class ucCombobox
 #Region " Control "
 
     'Data erst beim Sichbarwerden laden
-    Private Sub ucConfigCombobox_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub ucCombobox_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         ' Runs on every show and hide, reloading each time and keeping the selection, or the value
         ' given before the first load; a failed load is ignored and the old list stays.

@@ -10,10 +10,10 @@ Public Class ucConfigBeschreib
     Public Event NeuBeschreib_Closed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs)
 
     Private Sub bNeuBeschreib_Click(sender As Object, e As EventArgs) Handles bNeuBeschreib.Click
-        Dim con As New dNeuBeschreib
+        Dim frmNewConfig As New dNeuBeschreib
 
-        If con.ShowDialog = Windows.Forms.DialogResult.OK Then
-            RaiseEvent NeuBeschreib_Closed(con, New FormClosedEventArgs(CloseReason.None))
+        If frmNewConfig.ShowDialog = Windows.Forms.DialogResult.OK Then
+            RaiseEvent NeuBeschreib_Closed(frmNewConfig, New FormClosedEventArgs(CloseReason.None))
         End If
     End Sub
 

@@ -6,8 +6,7 @@ Public Class ucConfigGewerk
 
 
     Public Sub ShowGewerke()
-        Dim dt = DBLayer.SelectAllGewerk
-        m_dt = dt
+        m_dt = DBLayer.SelectAllGewerk
 
         ' The designer's colDelete binds to this column through its DataPropertyName "Delete".
         m_dt.Columns.Add("Delete").DefaultValue = "False"      'Column für die Bestätigung zum Löschen hinzufügen
@@ -45,8 +44,8 @@ Public Class ucConfigGewerk
         End If
         ' The grid may be sorted or filtered, so the row is taken from the grid row's own item.
         Dim row As DataRow = CType(dgvGewerke.SelectedCells(0).OwningRow.DataBoundItem, DataRowView).Row
-        Using dNProp As New dNeuGewerk(row)
-            dNProp.ShowDialog()
+        Using frmNewGewerk As New dNeuGewerk(row)
+            frmNewGewerk.ShowDialog()
         End Using
     End Sub
 
