@@ -54,13 +54,13 @@ Public Class Export
     ''' m_dtDefinition Spaltenüberschr erzeugen
     ''' </summary>
     Private Sub ExportNonSelection(tNode As TreeNode, ConfigID As Integer, ByRef dtGewerk As DataTable, ByRef dtDefinition As DataTable)
-        Dim bIsPoint = True
+        Dim bIsUntergruppe = True
         Dim sGewerk_ID = tNode.Name
-        ' Level-0 nodes are queried with bIsPoint False and deeper nodes with True. The node's
-        ' Name is passed as the key either way.
-        If tNode.Level = 0 Then bIsPoint = False
+        ' Level-0 nodes are queried with bIsUntergruppe False and deeper nodes with True. The
+        ' node's Name is passed as the key either way.
+        If tNode.Level = 0 Then bIsUntergruppe = False
 
-        Dim dtG As DataTable = DBLayer.SelectExportGewerk(bIsPoint, sGewerk_ID)
+        Dim dtG As DataTable = DBLayer.SelectExportGewerk(bIsUntergruppe, sGewerk_ID)
         ' The target starts without columns, so the first result's schema is cloned into it. ByRef
         ' lets that new table replace the caller's member.
         If dtGewerk.Columns.Count = 0 Then dtGewerk = dtG.Clone()
