@@ -7,8 +7,8 @@ Public Class ucImportDouble
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         dgvData.DataSource = dt
         ' Shows the text after the first dot, e.g. "schema.Table" gives "Table"; a name
-        ' without a dot throws.
-        lbl_Beschriftung.Text = tableName.Split("."c)(1)
+        ' without a dot, as for an .mdb, is shown whole.
+        lbl_Beschriftung.Text = tableName.Substring(tableName.IndexOf("."c) + 1)
         cbForAll.Text = "Für Alle übernehmen (" & dgvData.Rows.Count & ")"
 
         ' Alle Spalten der Anzeige außer der Update-Spalte Deaktivieren

@@ -3,15 +3,15 @@
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>A fresh database in its own folder, with a few trades, two configurations and definitions.</summary>
+''' <summary>A fresh database in its own folder, with a few trades, two configurations and definitions; with access, an .mdb.</summary>
 Friend Class TestDb
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "eldatia-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly File As String
     Public ReadOnly SqlDef As String
 
-    Public Sub New(Optional seed As Boolean = True)
+    Public Sub New(Optional seed As Boolean = True, Optional access As Boolean = False)
         Directory.CreateDirectory(Folder)
-        File = Path.Combine(Folder, "Konfiguration.db")
+        File = Path.Combine(Folder, If(access, "Konfiguration.mdb", "Konfiguration.db"))
         SqlDef = Path.Combine(Folder, "Konfiguration.sqldef")
         IO.File.WriteAllBytes(File, {})
         IO.File.WriteAllText(SqlDef, "Data Source=" & Folder & ";Initial Catalog=Konfiguration;Integrated Security=True;User Id='';Password=''")
@@ -74,7 +74,7 @@ Friend Class Host
         Form.Show()
         Application.DoEvents()
         If imgPath IsNot Nothing Then Functions.ImgPath = imgPath
-        Functions.DBPath = db.SqlDef
+        Functions.DBPath = If(db.File.EndsWith(".mdb"), db.File, db.SqlDef)
     End Sub
 
     Private Sub Panel_Reload(gewerkID As String, configID As Integer) Handles Panel.Reload
@@ -98,8 +98,11 @@ Friend Class Host
         GetType(ucConfigMain).GetMethod("NodeClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Panel, {MouseButtons.Left, node.Level, node})
     End Sub
 
-    ''' <summary>The panel's own subscriptions are shared and outlive it; a new panel starts clean.</summary>
+    ''' <summary>The panel's own subscriptions and DBLayer's table names are shared and outlive it; a new panel starts clean.</summary>
     Private Shared Sub ResetSharedEvents()
+        For Each f In GetType(DBLayer).GetFields().Where(Function(x) x.Name.StartsWith("cT_"))
+            f.SetValue(Nothing, f.Name.Substring(1))
+        Next
         For Each t In {GetType(Functions), GetType(dNeuGewerk), GetType(dNeuDefinition)}
             For Each f In t.GetFields(BindingFlags.NonPublic Or BindingFlags.Static).Where(Function(x) x.Name.EndsWith("Event"))
                 f.SetValue(Nothing, Nothing)

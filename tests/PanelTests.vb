@@ -278,6 +278,11 @@ Public Class PanelTests
             Assert.Equal({"E_LEUCHT", "E_STECK", "S_WB"}, db.Run("select TO_LAYER from T_GEWERK order by TO_LAYER").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
             Assert.Equal("Variante A", db.Value("select CONFIG_NAME2 from T_CONFIG_UEBERNAHME_BESCHREIB where CONFIG_ID = 1"))
         End Using
+        ' An .mdb's table names have no schema; its dialog opens all the same.
+        Dim access As New TestDb(access:=True)
+        Using Reimport(access, "update T_GEWERK set TO_LAYER = 'X' where GEWERK_ID = 1", Overwrite(Sub(dlg) dlg.cbForAll.Checked = True))
+            Assert.Equal("E_STECK", access.Value("select TO_LAYER from T_GEWERK where GEWERK_ID = 1"))
+        End Using
     End Sub
 
     <Fact>
